@@ -10,7 +10,7 @@ Partial Friend Class Form1
     ''' handled first and returns early, so the wait cursor, default button and output file are
     ''' never touched on that path.
     ''' </summary>
-    Private Sub Command1_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
+    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
         If Option2(3).Checked = True And Check4.CheckState = System.Windows.Forms.CheckState.Checked Then
             ch移動FFT()
         Else
