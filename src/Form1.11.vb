@@ -308,13 +308,13 @@ Partial Friend Class Form1
         If dlg1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Label10.Text = dlg1.FileName
             ' Path keeps its trailing backslash, so file names are appended directly.
-            HARMDIM.Path = Mid(dlg1.FileName, 1, InStrRev(dlg1.FileName, "\", -1))
+            HARMDIM.Path = Mid(dlg1.FileName, 1, InStrRev(dlg1.FileName, System.IO.Path.DirectorySeparatorChar, -1))
             Label2.Text = HARMDIM.Path
             ' Pattern is the folder plus "*" plus up to four characters of extension, dot
             ' included, e.g. "*.MEM".
             HEN_str = HARMDIM.Path & "*" & Mid(dlg1.FileName, InStrRev(dlg1.FileName, ".", -1), 4)
 
-            File_Change(Mid(dlg1.FileName, InStrRev(dlg1.FileName, "\", -1) + 1))
+            File_Change(Mid(dlg1.FileName, InStrRev(dlg1.FileName, System.IO.Path.DirectorySeparatorChar, -1) + 1))
 
             ReDim HARMDIM.FileName(0)
             HARMDIM.FileN_Max = 0
@@ -344,7 +344,7 @@ Partial Friend Class Form1
 
             ' Selecting the item raises SelectedIndexChanged, which updates Label1 and calls
             ' File_Change.
-            ListBox1.SelectedItem = Mid(dlg1.FileName, InStrRev(dlg1.FileName, "\", -1) + 1)
+            ListBox1.SelectedItem = Mid(dlg1.FileName, InStrRev(dlg1.FileName, System.IO.Path.DirectorySeparatorChar, -1) + 1)
 
 
         End If

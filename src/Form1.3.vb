@@ -58,7 +58,8 @@ Partial Friend Class Form1
 	''' <summary>
 	''' Any change to a per-channel tick clears HARMDIM.LoodFile.
 	''' </summary>
-	Private Sub Check17_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Check17_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+		Handles Check17.CheckStateChanged
 		Dim Index As Short = Check17.GetIndex(eventSender)
 		HARMDIM.LoodFile = ""
 	End Sub
@@ -89,7 +90,8 @@ Partial Friend Class Form1
 	''' Check8 and Check9 with the same index lock each other, so only one of the pair can be
 	''' ticked.
 	''' </summary>
-	Private Sub Check8_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Check8_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+		Handles Check8.CheckStateChanged
 		Dim Index As Short = Check8.GetIndex(eventSender)
 		If Check8(Index).CheckState = 1 Then
 			Check9(Index).Enabled = False
@@ -98,7 +100,8 @@ Partial Friend Class Form1
 		End If
 		
 	End Sub
-	Private Sub Check9_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Check9_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+		Handles Check9.CheckStateChanged
 		Dim Index As Short = Check9.GetIndex(eventSender)
 		If Check9(Index).CheckState = 1 Then
 			Check8(Index).Enabled = False
@@ -115,7 +118,8 @@ Partial Friend Class Form1
 	''' Keeps the sixteen selectors a one-to-one mapping. Comb(i) is the channel shown on selector
 	''' i, and Ch is its inverse.
 	''' </summary>
-	Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+		Handles Combo1.SelectedIndexChanged
 		Dim Index As Short = Combo1.GetIndex(eventSender)
 		Dim i As Short
 		' Any other selector already showing the newly chosen channel takes this selector's

@@ -412,7 +412,8 @@ Partial Friend Class Form1
 
 
 #Disable Warning
-	Private Sub File1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As	System.EventArgs)
+	Private Sub File1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As	System.EventArgs) _
+		Handles ListBox1.DoubleClick
 #enable Warning
 		'Data分割(Command1)を実行可ならダブルクリックで分割実行
         If chk = -1 Then  'DataDiver実行が有効な場合

@@ -329,13 +329,14 @@ Partial Friend Class Form1
         Label10.Visible = False
     End Sub
 
-    Private Sub Lab1OutN_Change()
+    Private Sub Lab1OutN_Change() _
+        Handles Lab1OutN.TextChanged
         ' The round trip through Single normalises the text, e.g. "1.50" becomes "1.5";
         ' non-numeric text throws.
         Lab1OutN.Text = CStr(CSng(Lab1OutN.Text))
     End Sub
 
-    Private Sub Label21_ChangeUICues(ByVal sender As System.Object, ByVal e As System.Windows.Forms.UICuesEventArgs) Handles Label21.ChangeUICues
+    Private Sub Label21_ChangeUICues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label21.TextChanged
         If Val(Label21.Text) < 200 Then
             Check13.Enabled = False
         Else
@@ -346,7 +347,8 @@ Partial Friend Class Form1
         If AllSelFlg = 0 Then Text10(1).Text = CStr(Val(Label21.Text) / 2000!)
     End Sub
 
-    Private Sub Label26_Change()
+    Private Sub Label26_Change() _
+        Handles Label26.TextChanged
 
         Dim ChFormfrom As Integer
 
@@ -363,7 +365,8 @@ Partial Friend Class Form1
 
     End Sub
 
-    Private Sub Option1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Option1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+        Handles Option1.CheckedChanged
         If eventSender.Checked Then
 
             Dim Index As Short = Option1.GetIndex(eventSender)
@@ -600,7 +603,8 @@ Partial Friend Class Form1
         End If
     End Sub
 
-    Private Sub Text11_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text11_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+        Handles Text11.TextChanged
 
         '追加 Sum=2^n
         If Val(Label21.Text) > 0 Then
