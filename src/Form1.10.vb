@@ -208,8 +208,8 @@ Partial Friend Class Form1
         End If
         ' The monitor channel is written as a root value, while Vp on the next line is written
         ' without a root.
-        If Check12.Item(0).CheckState = System.Windows.Forms.CheckState.Checked Then Print(2, "," & CStr(Math.Sqrt(Monita / Lab1OutN.Text)))
-        If Check12.Item(1).CheckState = System.Windows.Forms.CheckState.Checked Then Print(2, "," & CStr(Vp / Lab1OutN.Text))
+        If Check12.Item(0).CheckState = System.Windows.Forms.CheckState.Checked And Check10.Checked = False Then Print(2, "," & CStr(Math.Sqrt(Monita / Lab1OutN.Text)))
+        If Check12.Item(1).CheckState = System.Windows.Forms.CheckState.Checked And Check10.Checked = False Then Print(2, "," & CStr(Vp / Lab1OutN.Text))
         If LogecN <> 0 Then
             For Ph = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
                 ' Logic channels sit in the columns after the first Yuko columns of Dt. The sample
@@ -219,7 +219,7 @@ Partial Friend Class Form1
                 ' negative weight adds 1, 2, 4 or 8. Example: 12 (8+4) becomes 1+2 = 3, and 1
                 ' becomes 8. Higher bits are dropped.
                 ap = ((ap And 8) > 0) * -1 + ((ap And 4) > 0) * -2 + ((ap And 2) > 0) * -4 + ((ap And 1) > 0) * -8
-                Print(2, "," & CStr(ap))
+                If Check10.Checked = False Then Print(2, "," & CStr(ap))
             Next Ph
         End If
         If Check10.Checked = False Then PrintLine(2, "")

@@ -57,7 +57,7 @@ Partial Friend Class Form1
         Dim C(FFT_Max + 1) As Object
         ReDim HARMDIM.FFTi(FFT_Max)
         ReDim HARMDIM.FFTr(FFT_Max)
-        Dim FFT_v As Integer
+        Dim FFT_v As Double
         Dim CSVstr As String
         Dim c_bun As Short
         Dim ch_hen As Short
@@ -66,7 +66,7 @@ Partial Friend Class Form1
         Dim rectime, shoushun As Single
 
 
-        If Int((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)) > UBound(HARMDIM.OutDT, 1) Or UBound(HARMDIM.OutDT, 2) < 2 Then
+        If Int((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)) > UBound(HARMDIM.OutDT2, 1) Or UBound(HARMDIM.OutDT2, 2) < 2 Then
             ' ReDim without Preserve zeroes every accumulator. Column 0 holds the current window,
             ' column 1 the running sum, and column 2 the running maximum.
             ReDim HARMDIM.OutDT2(CInt((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)), 2)

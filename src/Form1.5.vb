@@ -116,10 +116,15 @@ Partial Friend Class Form1
                 Label14(Ch(m)).Text = wk2
                 Label14(Ch(m)).Enabled = x(m)
             Next
+            For m = 8 To 15
+                Label12(m).Text = "ch--ﾚﾝｼﾞ"
+                Label14(Ch(m)).Text = "--"
+                Label14(Ch(m)).Enabled = False
+            Next
 
             '        DTValue    ms    Label15(2).Text    SamplTim    Label15(3).Text
             '       28.770078   1    10ms/DIV    0.1    1000
-            If InStr(Label15(2).Text, "m") > 0 Then
+            If InStr(Label15(2).Text, "ms") > 0 Then
                 ms = 1000
             ElseIf InStr(Label15(2).Text, "u") > 0 Then
                 ms = 1000000.0#
@@ -316,9 +321,9 @@ Partial Friend Class Form1
                         Yuko = Yuko + 1
                         wk1 = New String(" ", 10)
                         FileGet(1, wk1, 49 + (k + 1) * 512)
-                        Label14(Ch(k)).Text = wk1
-                        Label14(Ch(k)).Text = Label14(Ch(k)).Text & "/fs"
-                        Label14(Ch(k)).Enabled = x(k) 'CkbChNumが参照渡し
+                        Label14(Ch(Yuko - 1)).Text = wk1
+                        Label14(Ch(Yuko - 1)).Text = Label14(Ch(Yuko - 1)).Text & "/fs"
+                        Label14(Ch(Yuko - 1)).Enabled = x(Yuko - 1) 'CkbChNumが参照渡し
                     ElseIf wk1 = "HL" Then
                         LogecN = LogecN + 1
                     End If

@@ -120,15 +120,15 @@ Partial Friend Class Form1
             '全波形　筐体形式8840
         ElseIf Tip = 41 Then
 
-            ReDim k86((LabASn.Text - 1) * HARMDIM.Yuko + HARMDIM.ChN)
+            ReDim k86((LabASn.Text - 1) * HARMDIM.Yuko * (RmsFrg + 1) + HARMDIM.Yuko * (RmsFrg + 1) - 1)
             '88PW=88LHからヘッダー分の512Byteを飛ばす。
             FileGet(1, k86, 512 * hd + 1)
 
             For working = 0 To LabASn.Text - 1
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
                     HARMDIM_CH = HARMDIM.Ch(ch2)
-                    ' Samples are interleaved: sample n of channel c sits at k86(c + n*Yuko).
-                    HARMDIM.Dt(working, HARMDIM_CH) = HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    ' Samples are interleaved: sample n of column c sits at k86(c + n*Yuko*(RmsFrg+1)).
+                    HARMDIM.Dt(working, HARMDIM_CH) = HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
                 Next ch2
                 If LogecN Then
                     ' The logic bytes follow the whole analog block read into k86, one per
@@ -148,7 +148,7 @@ Partial Friend Class Form1
             '全波形　筐体形式8880又は88PS(ADの範囲が0から16384なのでオフセットをする)
         ElseIf Tip = 80 Then
 
-            ReDim k86((LabASn.Text - 1) * HARMDIM.Yuko + HARMDIM.Yuko - 1)
+            ReDim k86((LabASn.Text - 1) * HARMDIM.Yuko * (RmsFrg + 1) + HARMDIM.Yuko * (RmsFrg + 1) - 1)
             '88PW=88LHからヘッダー分の512Byteを飛ばす。
             FileGet(1, k86, 512 * hd + 1)
 
@@ -159,15 +159,15 @@ Partial Friend Class Form1
                     '88PSの12bit A/DのデータレンジはD3-16392なので8192を引きます 16ステップの1chとかで
                     'D3-1024になるのでDT側で補正します　右シフトは無効で行います
 
-                    HARMDIM.Dt(working, HARMDIM_CH) = (HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko)) - 8192) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(working, HARMDIM_CH) = (HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) - 8192) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
 
                 Next ch2
                 If LogecN Then
                     FileGet(1, KBLB(0))
                     a = KBLB(0) \ 16
                     b1 = (KBLB(0) Mod 16)
-                    HARMDIM.Dt(working, HARMDIM_CH) = a
-                    If LogecN = 2 Then HARMDIM.Dt(working, HARMDIM_CH + 1) = b1
+                    HARMDIM.Dt(working, ch2) = a
+                    If LogecN = 2 Then HARMDIM.Dt(working, ch2 + 1) = b1
                 End If
             Next working
 
@@ -280,7 +280,7 @@ Partial Friend Class Form1
 
             SbdbId = SbdbId + DbSbi
 
-            ReDim k86(HARMDIM.Yuko - 1)
+            ReDim k86(HARMDIM.Yuko * (RmsFrg + 1) - 1)
 
 
             ' Positions the file so the following per-sample reads begin exactly at SbdbId.

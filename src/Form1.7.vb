@@ -8,7 +8,7 @@ Partial Friend Class Form1
 	'外部制御 VIPQ解析
 	Public Sub VIPQFFT処理()
 		
-		Dim j, k As Integer
+		Dim j As Integer, k As Double
 		Dim Miki As Single
 		Dim D1, D2, D10 As Single
 		Dim P, Q As Single
@@ -18,7 +18,7 @@ Partial Friend Class Form1
 		Dim Mj, Mk As Integer
 		Dim Ml As Short
 		Dim GyouSu As Short
-		Dim Kk As Short
+		Dim Kk As Integer
 		Dim BnkNum As Integer
 		Dim Sign As Short
 		Dim DnUpN As Single
@@ -57,7 +57,7 @@ Partial Friend Class Form1
 		End If
 		
 		
-		For Kk = 0 To CShort(BnkNum)
+		For Kk = 0 To BnkNum
             HARMDIM.PQVI(0, 0, Kk) = CSng(Math.Sqrt(((HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0)) ^ 2 +
                                               (HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1)) ^ 2 +
                                               (HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0) - HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1)) ^ 2) / 3) / CDbl(V_Div.Text) * CDbl(Text7(0).Text))
@@ -123,7 +123,7 @@ Partial Friend Class Form1
         Next Kk
 
         For Kk = 0 To CInt(BnkNum / 2)
-            k = CInt(-Miki / BnkNum * Kk)
+            k = -Miki / BnkNum * Kk
             HARMDIM.Wr(Kk) = CSng(Math.Cos(k))
             HARMDIM.Wi(Kk) = CSng(Math.Sin(k))
         Next Kk
@@ -233,7 +233,7 @@ Partial Friend Class Form1
             Print(2, CStr(HARMDIM.OutDT2(0, Kk)) & "," & CStr(HARMDIM.OutDT2(1, Kk)))
 			
             For Ml = 0 To CShort(Mj)
-                For C = 0 To 6 
+                For C = 0 To 3
                     Print(2, "," & CStr(HARMDIM.OutDT2(C + 2 + Ml * 4, Kk)))
                 Next
             Next
@@ -250,7 +250,7 @@ Partial Friend Class Form1
 
 		
 		Dim i As Short
-		Dim j, k As Integer
+		Dim j As Integer, k As Double
 		Dim Miki As Single
 		Dim P, Q  As Single
 		Dim DSGN As Short
@@ -313,7 +313,7 @@ Partial Friend Class Form1
         Next Kk
 		
         For Kk = 0 To CInt(BnkNum / 2)
-            k = CInt(-Miki / BnkNum * Kk)
+            k = -Miki / BnkNum * Kk
             HARMDIM.Wr(Kk) = CSng(Math.Cos(k))
             HARMDIM.Wi(Kk) = CSng(Math.Sin(k))
         Next Kk
@@ -331,7 +331,7 @@ Partial Friend Class Form1
                 HARMDIM.OutDT2(Ml * 2, Kk) = CSng(Math.Sqrt(Q ^ 2 + P ^ 2))
                 ' The tiny added term keeps the division defined when Q is zero. Int truncates the
                 ' degrees toward minus infinity.
-                HARMDIM.OutDT2(Ml * 2 + 1, Kk) = CSng(Int(Math.Atan(P / (Q + 0.00000000000000000001) - ((Q < 0) * 3S)) * 180 / 3.14159))
+                HARMDIM.OutDT2(Ml * 2 + 1, Kk) = CSng(Int((Math.Atan(P / (Q + 0.00000000000000000001)) - ((Q < 0) * 3S)) * 180 / 3.14159))
             Next
         Next Ml
 		

@@ -8,7 +8,7 @@ Partial Friend Class Form1
 	
 	Sub PQOut10ms()
 		
-		Dim NN As Short
+		Dim NN As Integer
 		Dim AA As Short
 		Dim Cn As Integer
 		
