@@ -1,6 +1,9 @@
 Imports System.Threading
 Imports M88xxVIPQ.My
 
+' The tests share the one main window, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program's main window as the program does: the default instance of Form1, shown on
 ''' its own UI thread. Message boxes are closed by a timer, which keeps their texts.
@@ -8,6 +11,9 @@ Imports M88xxVIPQ.My
 Friend Module Ui
     Private ReadOnly started As New Lazy(Of Form1)(AddressOf Start)
     Private ReadOnly boxes As New List(Of String)
+
+    ''' <summary>The path the next file dialog is answered with.</summary>
+    Friend FileToOpen As String
 
     ''' <summary>The main window, started once for all tests.</summary>
     Friend ReadOnly Property Main As Form1
@@ -39,18 +45,42 @@ Friend Module Ui
 
     Private Sub CloseBoxes(sender As Object, e As EventArgs)
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToArray()
-            If f.Modal Then
+            Dim open = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
+            If f.Modal AndAlso open IsNot Nothing AndAlso FileToOpen IsNot Nothing Then
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToOpen
+                FileToOpen = Nothing
+                open.PerformClick()
+            ElseIf f.Modal Then
                 SyncLock boxes
-                    boxes.Add(f.Text & ":" & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                    boxes.Add(f.Text & ":" & Dump(f))
                 End SyncLock
                 f.Close()
             End If
         Next
     End Sub
 
+    Function Dump(c As Control) As String
+        Return c.GetType().Name & "[" & c.Name & "|" & c.Text & "](" & String.Join(",", c.Controls.Cast(Of Control).Select(AddressOf Dump)) & ")"
+    End Function
+
     ''' <summary>Runs the action on the UI thread and waits for it.</summary>
     Friend Sub Run(action As Action)
-        Main.Invoke(action)
+        Main.Invoke(
+            Sub()
+                Try
+                    action()
+                Catch
+                    ' A job that stopped half way may leave its files open for the next test.
+                    Microsoft.VisualBasic.FileSystem.FileClose()
+                    Throw
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>Opens the file as a user does: Button2, and the file dialog answered with it.</summary>
+    Friend Sub Open(file As String)
+        FileToOpen = file
+        Run(Sub() Main.Button2.PerformClick())
     End Sub
 
     ''' <summary>Texts of the message boxes closed since the last call.</summary>
