@@ -135,6 +135,6 @@ Friend Module Files
 
     ''' <summary>Rows of a CSV file, split at commas.</summary>
     Friend Function Csv(file As String) As String()()
-        Return IO.File.ReadAllLines(file, Encoding.Default).Select(Function(l) l.Split(","c)).ToArray()
+        Return IO.File.ReadAllLines(file, Encoding.UTF8).Select(Function(l) l.Split(","c)).ToArray()
     End Function
 End Module
