@@ -34,12 +34,12 @@ Friend Module Files
     ''' </summary>
     Friend Sub WriteHw(file As String, model As String, timeDiv As String, tDiv As Integer, vDiv As Integer,
                        ranges As String(), data As Integer(,), Optional rms As Boolean = False,
-                       Optional logic As Byte() = Nothing, Optional day As String = "24-05-17")
+                       Optional logic As Byte() = Nothing, Optional time As String = "12:34:56")
         Dim samples = data.GetLength(0)
         Dim hd = 1 + ranges.Length + If(logic Is Nothing, 0, 1)
         Using out As New FileStream(file, FileMode.Create)
             out.Write(Record("HW", CStr(hd), model, "", If(rms, "RMS", "MEM"), CStr(samples \ tDiv), CStr(samples),
-                             day, "12:34:56", "", CStr(tDiv), timeDiv, "", "", CStr(vDiv), "", "", "", "", "0"), 0, 512)
+                             "24-05-17", time, "", CStr(tDiv), timeDiv, "", "", CStr(vDiv), "", "", "", "", "0"), 0, 512)
             For i = 0 To ranges.Length - 1
                 out.Write(Record("HC", CStr(i + 1), "ON", "", ranges(i)), 0, 512)
             Next
@@ -97,7 +97,7 @@ Friend Module Files
         Dim head = Record("HW", CStr(1 + ranges.Length), "8420")
         Put(head, 73, "1       ")
         Put(head, 85, "24-05-17")
-        Put(head, 97, " 12:00:00")
+        Put(head, 97, " 12:00:30")
         Put(head, 145, interval.PadRight(5))
         Put(head, 181, CStr(samples).PadRight(7))
         Put(head, 205, "0    ")

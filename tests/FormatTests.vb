@@ -4,6 +4,10 @@ Imports M88xxVIPQ
 Public Class FormatTests
     Private ReadOnly form As Form1 = Ui.Main
 
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
     Private Shared Function Ramp(samples As Integer, columns As Integer) As Integer(,)
         Dim data(samples - 1, columns - 1) As Integer
         For n = 0 To samples - 1
@@ -119,7 +123,7 @@ Public Class FormatTests
         Ui.Run(
             Sub()
                 Assert.Equal("8420", form.Label15(4).Text)
-                Assert.Equal("12:00:00", form.Label15(1).Text)
+                Assert.Equal("12:00:30", form.Label15(1).Text)
                 Assert.Equal("5V/fs", form.Label14(0).Text.Replace(" ", ""))
                 Assert.True(form.Option1(4).Checked)
                 Assert.True(form.Command1.Enabled)

@@ -4,15 +4,19 @@ Imports M88xxVIPQ
 Public Class PqTests
     Private ReadOnly form As Form1 = Ui.Main
 
+    Public Sub New()
+        Ui.Reset()
+    End Sub
+
     ''' <summary>
     ''' A balanced 50 Hz load lagging 30°, 2000 samples a second: ch1 = Vuv, ch2 = Vwv (100 V
     ''' peak), ch3 = Iu, ch4 = Iw (50 A peak); reverse rotation exchanges v and w.
     ''' </summary>
-    Friend Shared Function Balanced(dir As String, Optional reverse As Boolean = False, Optional samples As Integer = 400, Optional name As String = "A.MEM") As String
+    Friend Shared Function Balanced(dir As String, Optional reverse As Boolean = False, Optional samples As Integer = 400, Optional name As String = "A.MEM", Optional time As String = "12:34:56") As String
         Dim s = If(reverse, -1, 1)
         Dim file = IO.Path.Combine(dir, name)
         Files.WriteHw(file, "8841", "50ms", 100, 1000, {"100V", "100V", "100V", "100V"},
-                      Files.Sines(samples, 2000, {1000, 1000, 500, 500}, {30 * s, 90 * s, -30, If(reverse, -150, 90)}))
+                      Files.Sines(samples, 2000, {1000, 1000, 500, 500}, {30 * s, 90 * s, -30, If(reverse, -150, 90)}), time:=time)
         Return file
     End Function
 

@@ -77,6 +77,22 @@ Friend Module Ui
             End Sub)
     End Sub
 
+    ''' <summary>Puts back the choices that tests change, as the program starts with them.</summary>
+    Friend Sub Reset()
+        Run(
+            Sub()
+                Dim form = Main
+                form.Option1(2).Checked = True
+                For Each box In {form.Check1, form.Check3, form.Check4, form.Check5, form.Check6, form.Check10, form.Check11, form.Check13, form.Check15, form.Check16, form.Check12(0), form.Check12(1)}
+                    box.Checked = False
+                Next
+                form.Check2.Checked = True
+                form.Option2(0).PerformClick()
+                form.Text2(0).Text = "0"
+                form.Text6.Text = CStr(Date.Now.Year)
+            End Sub)
+    End Sub
+
     ''' <summary>Opens the file as a user does: Button2, and the file dialog answered with it.</summary>
     Friend Sub Open(file As String)
         FileToOpen = file
