@@ -36,7 +36,7 @@ Partial Friend Class Form02
 		ReDim Amplitude(cols), Angle(cols)
 		Dim col, i As Integer
 		For col = 0 To cols
-			Dim re, im As Double
+			Dim re As Double = 0, im As Double = 0
 			For i = 0 To n - 1
 				re += Dt(i, col) * Math.Cos(2 * Math.PI * freq * i / rate)
 				im -= Dt(i, col) * Math.Sin(2 * Math.PI * freq * i / rate)

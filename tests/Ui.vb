@@ -82,6 +82,7 @@ Friend Module Ui
         Run(
             Sub()
                 Dim form = Main
+                form.Show()
                 form.Option1(2).Checked = True
                 For Each box In {form.Check1, form.Check3, form.Check4, form.Check5, form.Check6, form.Check10, form.Check11, form.Check13, form.Check15, form.Check16, form.Check12(0), form.Check12(1)}
                     box.Checked = False
