@@ -74,14 +74,13 @@ Public Class CsvTests
         Open(IO.Path.Combine(rmsDir, "A.RMS"))
         Ui.Run(
             Sub()
-                form.Text6.Text = "2024"
                 form.Text3(0).Text = "1"
                 form.Check11.Checked = True
                 form.Command3.PerformClick()
             End Sub)
         Dim rows = Files.Csv(IO.Path.Combine(rmsDir, "Rms時刻統計DT.csv"))
         Assert.Equal({"測定日時", "ch1Max(Ave)", "ch1min(Ave)", "ch1Max(Max)", "ch1min(Max)", "ch1Max(min)", "ch1min(min)"}, rows(0).Take(7))
-        Assert.Equal({"2024/05/17 12:00:00", "2024/05/17 13:00:00", "2024/05/17 14:00:00", "2024/05/17 15:00:00"}, rows.Skip(1).Select(Function(r) r(0).Trim()))
+        Assert.Equal({12, 13, 14, 15}.Select(Function(h) Files.Day.AddHours(h)), rows.Skip(1).Select(Function(r) CDate(r(0))))
         Assert.Equal({26.0, 60, 60, 34}, Column(rows, "n"))
         ' 13:00 holds minutes 26 to 85, scaled by 100/1000.
         Assert.Equal({5.55, 8.5, 2.6}, {rows(2)(1), rows(2)(3), rows(2)(5)}.Select(Function(v) Math.Round(Double.Parse(v), 2)))
@@ -96,7 +95,6 @@ Public Class CsvTests
         Open(IO.Path.Combine(loggerDir, "A.MEM"))
         Ui.Run(
             Sub()
-                form.Text6.Text = "2024"
                 form.Check11.Checked = True
                 form.Command3.PerformClick()
             End Sub)
@@ -108,15 +106,21 @@ Public Class CsvTests
         Ui.Run(Sub() form.Check11.Checked = False)
     End Sub
 
-    <Fact>
-    Public Sub BatchOverAFolder()
+    ''' <summary>A folder of two P-Q files, the first one opened in 実効値演算.</summary>
+    Private Function TwoBalancedFiles() As String
         Dim dir = Files.NewFolder()
         PqTests.Balanced(dir, name:="A.MEM", time:="10:00:00")
         PqTests.Balanced(dir, name:="B.MEM", time:="11:00:00")
         Open(IO.Path.Combine(dir, "A.MEM"))
+        Ui.Run(Sub() PqTests.PqMode(form))
+        Return dir
+    End Function
+
+    <Fact>
+    Public Sub BatchOverAFolder()
+        Dim dir = TwoBalancedFiles()
         Ui.Run(
             Sub()
-                PqTests.PqMode(form)
                 form.Command3.PerformClick()
             End Sub)
         Assert.True(IO.File.Exists(IO.Path.Combine(dir, "17D10-00-00.csv")))
@@ -131,13 +135,9 @@ Public Class CsvTests
 
     <Fact>
     Public Sub BatchWithStatisticsOnlyAndCompensationColumns()
-        Dim dir = Files.NewFolder()
-        PqTests.Balanced(dir, name:="A.MEM", time:="10:00:00")
-        PqTests.Balanced(dir, name:="B.MEM", time:="11:00:00")
-        Open(IO.Path.Combine(dir, "A.MEM"))
+        Dim dir = TwoBalancedFiles()
         Ui.Run(
             Sub()
-                PqTests.PqMode(form)
                 form.Check13.Checked = True
                 form.Check10.Checked = True
                 form.Check12(0).Checked = True

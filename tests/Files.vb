@@ -6,6 +6,9 @@ Imports System.Text
 ''' positions as FileGet uses them; ASCII header bytes; "HW" fields of 12 bytes padded with NUL).
 ''' </summary>
 Friend Module Files
+    ''' <summary>The measurement day of every file: 17 May of this year, the year Text6 starts with.</summary>
+    Friend ReadOnly Day As New Date(Date.Now.Year, 5, 17)
+    Private ReadOnly DayText As String = Day.ToString("yy-MM-dd")
     ''' <summary>A new empty folder.</summary>
     Friend Function NewFolder() As String
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "m88xx-" & Guid.NewGuid().ToString("N"))
@@ -39,7 +42,7 @@ Friend Module Files
         Dim hd = 1 + ranges.Length + If(logic Is Nothing, 0, 1)
         Using out As New FileStream(file, FileMode.Create)
             out.Write(Record("HW", CStr(hd), model, "", If(rms, "RMS", "MEM"), CStr(samples \ tDiv), CStr(samples),
-                             "24-05-17", time, "", CStr(tDiv), timeDiv, "", "", CStr(vDiv), "", "", "", "", "0"), 0, 512)
+                             DayText, time, "", CStr(tDiv), timeDiv, "", "", CStr(vDiv), "", "", "", "", "0"), 0, 512)
             For i = 0 To ranges.Length - 1
                 out.Write(Record("HC", CStr(i + 1), "ON", "", ranges(i)), 0, 512)
             Next
@@ -67,7 +70,7 @@ Friend Module Files
         Dim head(1023) As Byte
         Put(head, 1, "HIOKI8825")
         Put(head, 16, " 1")
-        Put(head, 25, "24-05-17")
+        Put(head, 25, DayText)
         Put(head, 34, "12:34:56")
         Put(head, 42, "0")
         Put(head, 76, "20      ")
@@ -96,7 +99,7 @@ Friend Module Files
         Dim samples = data.GetLength(0)
         Dim head = Record("HW", CStr(1 + ranges.Length), "8420")
         Put(head, 73, "1       ")
-        Put(head, 85, "24-05-17")
+        Put(head, 85, DayText)
         Put(head, 97, " 12:00:30")
         Put(head, 145, interval.PadRight(5))
         Put(head, 181, CStr(samples).PadRight(7))

@@ -44,7 +44,7 @@ Public Class FormatTests
                 Assert.Equal({"A.MEM", "B.MEM"}, form.ListBox1.Items.Cast(Of String).OrderBy(Function(s) s).ToArray())
                 Assert.Equal("A.MEM", form.ListBox1.SelectedItem)
                 Assert.Equal("8841", form.Label15(4).Text)
-                Assert.Equal(#5/17/2024#, CDate(form.Label15(0).Text))
+                Assert.Equal(Files.Day, CDate(form.Label15(0).Text))
                 Assert.Equal("12:34:56", form.Label15(1).Text)
                 Assert.Equal("10ms/DIV", form.Label15(2).Text)
                 Assert.Equal("40", form.LabASn.Text)

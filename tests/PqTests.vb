@@ -65,7 +65,7 @@ Public Class PqTests
             End Sub)
         Ui.Run(Sub() form.Check12(0).Checked = False)
         Ui.Run(Sub() form.Check12(1).Checked = False)
-        Assert.Equal({"2024/05/17", "12:34:56", "PT=1", "ｸﾗﾝﾌﾟ1=0.2"}, rows(0))
+        Assert.Equal({Files.Day.ToString("yyyy/MM/dd"), "12:34:56", "PT=1", "ｸﾗﾝﾌﾟ1=0.2"}, rows(0))
         Dim header = rows(1)
         For Each name In {"基本(V)", "基本1(A)", "5次(V)", "5次1(A)", "Vuv", "I1u", "Q1w", "補償前V", "理論補償値", "周波数"}
             Assert.Contains(name, header)

@@ -90,7 +90,6 @@ Friend Module Ui
                 form.Check2.Checked = True
                 form.Option2(0).PerformClick()
                 form.Text2(0).Text = "0"
-                form.Text6.Text = CStr(Date.Now.Year)
             End Sub)
     End Sub
 
