@@ -47,6 +47,10 @@ Friend Module Files
                 out.Write(Record("HC", CStr(i + 1), "ON", "", ranges(i)), 0, 512)
             Next
             If logic IsNot Nothing Then out.Write(Record("HL", "1", "ON"), 0, 512)
+            If model.StartsWith("886") Then
+                Blocks886(out, data)
+                Return
+            End If
             For n = 0 To samples - 1
                 For c = 0 To data.GetLength(1) - 1
                     Dim v = data(n, c)
@@ -62,6 +66,38 @@ Friend Module Files
             Next
             If logic IsNot Nothing Then out.Write(logic, 0, logic.Length)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The block chain of an 886x file: the LWBBWINF header, one SXACAWMN block of scale factors
+    ''' per channel (mantissa 1, offset 0, factor 1000), an end block, then LWBBWDAT and LXIIWBLK
+    ''' before the samples, little-endian and stored as 16 times the value.
+    ''' </summary>
+    Private Sub Blocks886(out As IO.FileStream, data As Integer(,))
+        Dim channels = data.GetLength(1)
+        Dim info(32 + channels * 64 + 16 - 1) As Byte
+        Put(info, 1, "LWBBWINF")
+        BitConverter.GetBytes(info.Length).CopyTo(info, 16)
+        For c = 0 To channels - 1
+            Dim b = 32 + c * 64
+            Put(info, b + 1, "SXACAWMN")
+            BitConverter.GetBytes(CShort(64)).CopyTo(info, b + 12)
+            BitConverter.GetBytes(1).CopyTo(info, b + 49)
+            BitConverter.GetBytes(CShort(1000)).CopyTo(info, b + 59)
+        Next
+        Put(info, 32 + channels * 64 + 1, "LWBBWEND")
+        BitConverter.GetBytes(CShort(16)).CopyTo(info, 32 + channels * 64 + 12)
+        Dim dat(63) As Byte
+        Put(dat, 1, "LWBBWDAT")
+        Put(dat, 33, "LXIIWBLK")
+        BitConverter.GetBytes(32).CopyTo(dat, 48)
+        out.Write(info, 0, info.Length)
+        out.Write(dat, 0, dat.Length)
+        For n = 0 To data.GetLength(0) - 1
+            For c = 0 To channels - 1
+                out.Write(BitConverter.GetBytes(CShort(data(n, c) * 16)), 0, 2)
+            Next
+        Next
     End Sub
 
     ''' <summary>An 8840 file ("HIOKI8825"): one block of 12-bit samples per enabled channel.</summary>

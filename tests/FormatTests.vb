@@ -82,7 +82,7 @@ Public Class FormatTests
 
     <Fact>
     Public Sub ReadsEachHwModel()
-        For Each model In {"8835", "8847", "MR8880"}
+        For Each model In {"8835", "8847", "MR8880", "8860"}
             Dim dir = Files.NewFolder()
             Dim data = Ramp(25, 3)
             Files.WriteHw(IO.Path.Combine(dir, "A.MEM"), model, "10ms", 100, 1000, {"100V", "50V", "20V"}, data)
