@@ -11,10 +11,7 @@ Partial Friend Class Form02
 	''' <summary>RMS of the fundamental (scaled as the other jobs scale Dt) and angle in degrees.</summary>
 	Friend Amplitude(), Angle() As Single
 
-	Private Sub Form02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-		Phasors()
-	End Sub
-
+	''' <summary>Every show, the first one included, works the phasors out again.</summary>
 	Private Sub Form02_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 		If Visible Then Phasors()
 	End Sub
