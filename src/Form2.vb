@@ -36,15 +36,17 @@ Partial Friend Class Form2
 		Dim col, i As Integer
 		For col = 0 To Math.Min(ChN, UBound(Dt, 2))
 			' Each band is scaled to the largest value it shows.
+			Dim values(SampleCount - 1) As Single
 			Dim peak As Single = 0
 			For i = 0 To SampleCount - 1
-				peak = Math.Max(peak, Math.Abs(Dt(FirstSample + i, col) * chl(col) / vDiv))
+				values(i) = Dt(FirstSample + i, col) * chl(col) / vDiv
+				peak = Math.Max(peak, Math.Abs(values(i)))
 			Next i
 			If peak = 0 Then peak = 1
 			Dim mid As Single = bandH * (col + 0.5!)
 			Dim pts(SampleCount - 1) As PointF
 			For i = 0 To SampleCount - 1
-				pts(i) = New PointF(i * xStep, mid - Dt(FirstSample + i, col) * chl(col) / vDiv / peak * bandH * 0.45!)
+				pts(i) = New PointF(i * xStep, mid - values(i) / peak * bandH * 0.45!)
 			Next i
 			Using pen As New Pen(colors(col Mod colors.Length))
 				e.Graphics.DrawLines(pen, pts)
