@@ -23,10 +23,10 @@ Public Class FormatTests
         Ui.Run(Sub() form.DTLood())
     End Sub
 
-    Private Sub AssertColumns(data As Integer(,), Optional offset As Integer = 0)
+    Private Sub AssertColumns(data As Integer(,))
         For n = 0 To data.GetLength(0) - 1
             For c = 0 To data.GetLength(1) - 1
-                Assert.Equal(data(n, c), CInt(HARMDIM.Dt(n, c + offset)))
+                Assert.Equal(data(n, c), CInt(HARMDIM.Dt(n, c)))
             Next
         Next
     End Sub

@@ -6,7 +6,7 @@ Imports M88xxVIPQ.My
 
 ''' <summary>
 ''' Runs the program's main window as the program does: the default instance of Form1, shown on
-''' its own UI thread. Message boxes are closed by a timer, which keeps their texts.
+''' its own UI thread. Message boxes are closed by a timer, which keeps their titles.
 ''' </summary>
 Friend Module Ui
     Private ReadOnly started As New Lazy(Of Form1)(AddressOf Start)
@@ -52,16 +52,12 @@ Friend Module Ui
                 open.PerformClick()
             ElseIf f.Modal Then
                 SyncLock boxes
-                    boxes.Add(f.Text & ":" & Dump(f))
+                    boxes.Add(f.Text)
                 End SyncLock
                 f.Close()
             End If
         Next
     End Sub
-
-    Function Dump(c As Control) As String
-        Return c.GetType().Name & "[" & c.Name & "|" & c.Text & "](" & String.Join(",", c.Controls.Cast(Of Control).Select(AddressOf Dump)) & ")"
-    End Function
 
     ''' <summary>Runs the action on the UI thread and waits for it.</summary>
     Friend Sub Run(action As Action)
@@ -99,7 +95,7 @@ Friend Module Ui
         Run(Sub() Main.Button2.PerformClick())
     End Sub
 
-    ''' <summary>Texts of the message boxes closed since the last call.</summary>
+    ''' <summary>Titles of the message boxes closed since the last call.</summary>
     Friend Function TakeBoxes() As List(Of String)
         SyncLock boxes
             Dim taken As New List(Of String)(boxes)
