@@ -361,8 +361,6 @@ Partial Friend Class Form1
             Next
             FileClose(3)
         ElseIf Option2(1).Checked = True And Option1(4).Checked = True And Check11.CheckState = 1 Then   'Rms時刻統計情報DT
-            Call Command1_Click(Command1, New System.EventArgs())
-
             If VB.Right(Path, 1) = "\" Then
                 FileOpen(3, Path & "時刻統計DT.csv", OpenMode.Output)
             Else

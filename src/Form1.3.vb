@@ -137,6 +137,10 @@ Partial Friend Class Form1
 		For i = 0 To 15
 			HARMDIM.Ch(HARMDIM.Comb(i)) = i
 		Next
+		' As a per-channel tick does, the change makes the next conversion reload, and the chosen
+		' file's ranges are placed in the rows of the new mapping.
+		HARMDIM.LoodFile = ""
+		If ListBox1.SelectedIndex >= 0 Then File_Change(ListBox1.SelectedItem)
 	End Sub
 
 End Class

@@ -126,9 +126,11 @@ Partial Friend Class Form1
 
             For working = 0 To LabASn.Text - 1
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
-                    HARMDIM_CH = HARMDIM.Ch(ch2)
+                    ' File channel k's columns (its Max/min pair in an RMS file) land in the
+                    ' columns of row Ch(k).
+                    HARMDIM_CH = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
                     ' Samples are interleaved: sample n of column c sits at k86(c + n*Yuko*(RmsFrg+1)).
-                    HARMDIM.Dt(working, HARMDIM_CH) = HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(working, HARMDIM_CH) = HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) * (CShort(Check17(HARMDIM_CH \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
                 Next ch2
                 If LogecN Then
                     ' The logic bytes follow the whole analog block read into k86, one per
@@ -154,12 +156,12 @@ Partial Friend Class Form1
 
             For working = 0 To LabASn.Text - 1
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
-                    HARMDIM_CH = HARMDIM.Ch(ch2)
+                    HARMDIM_CH = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
 
                     '88PSの12bit A/DのデータレンジはD3-16392なので8192を引きます 16ステップの1chとかで
                     'D3-1024になるのでDT側で補正します　右シフトは無効で行います
 
-                    HARMDIM.Dt(working, HARMDIM_CH) = (HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) - 8192) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(working, HARMDIM_CH) = (HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) - 8192) * (CShort(Check17(HARMDIM_CH \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
 
                 Next ch2
                 If LogecN Then
@@ -290,11 +292,11 @@ Partial Friend Class Form1
                 FileGet(1, k86)
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
 
-                    HARMDIM_CH = HARMDIM.Ch(ch2)
+                    HARMDIM_CH = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
 
                     ' Same unsigned reading, e.g. -32768 becomes 32768; the column 1 / column
                     ' 0 ratio is added before the sum is divided by 16.
-                    HARMDIM.Dt(working, HARMDIM_CH) = (k86(ch2) - (k86(ch2) < 0) * 65536 + HARMDIM.Sok86kisu(ch2, 1) / HARMDIM.Sok86kisu(ch2, 0)) / 16
+                    HARMDIM.Dt(working, HARMDIM_CH) = (k86(ch2) - (k86(ch2) < 0) * 65536 + HARMDIM.Sok86kisu(ch2, 1) / HARMDIM.Sok86kisu(ch2, 0)) / 16 * (CShort(Check17(HARMDIM_CH \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
 
                 Next ch2
             Next working
@@ -307,9 +309,9 @@ Partial Friend Class Form1
         ' branch.
         For ch2 = 0 To 15
             If Tip = 86 Then
-                ' For this model the range comes from the file's scale factors and V_Div, not
-                ' from the label.
-                HARMDIM.chl(ch2) = HARMDIM.Sok86kisu(ch2, 0) * HARMDIM.Sok86kisu(ch2, 2) / 1000! * 16 * CDbl(V_Div.Text)
+                ' For this model the range comes from the scale factors of the file channel
+                ' Comb(ch2) that landed in this row, and V_Div, not from the label.
+                HARMDIM.chl(ch2) = HARMDIM.Sok86kisu(HARMDIM.Comb(ch2), 0) * HARMDIM.Sok86kisu(HARMDIM.Comb(ch2), 2) / 1000! * 16 * CDbl(V_Div.Text)
             ElseIf InStr(Label14(ch2).Text, "mV") > 0 Then
                 ' Takes the first three characters: "500mV" gives 0.5.
                 HARMDIM.chl(ch2) = Val(Mid(Label14(ch2).Text, 1, 3)) / 1000
@@ -396,8 +398,9 @@ Partial Friend Class Form1
             ElseIf Index = 3 Then 'S
                 Option2(0).Enabled = False
                 Option2(2).Enabled = False
-                ' S mode disables options 0 and 2, so a checked one is moved to 1.
-                If Option2(0).Checked Or Option2(2).Checked Then Option2(1).Checked = True
+                ' S mode disables options 0 and 2, so a checked one is moved to 1, and its Click
+                ' sets the panels.
+                If Option2(0).Checked Or Option2(2).Checked Then Option2(1).Checked = True : Option2_Click(Option2(1), New System.EventArgs())
                 If RmsFrg = 1 Then
                     Command1.Enabled = True
                     Command2.Enabled = True
@@ -407,6 +410,7 @@ Partial Friend Class Form1
                 End If
             ElseIf Index = 4 Then
                 Option2(1).Checked = True
+                Option2_Click(Option2(1), New System.EventArgs())
                 Frame2.Enabled = False
                 If Val(Label15(4).Text) = 8420 Then
                     Command1.Enabled = True

@@ -331,7 +331,7 @@ Partial Friend Class Form1
                 HARMDIM.OutDT2(Ml * 2, Kk) = CSng(Math.Sqrt(Q ^ 2 + P ^ 2))
                 ' The tiny added term keeps the division defined when Q is zero. Int truncates the
                 ' degrees toward minus infinity.
-                HARMDIM.OutDT2(Ml * 2 + 1, Kk) = CSng(Int((Math.Atan(P / (Q + 0.00000000000000000001)) - ((Q < 0) * 3S)) * 180 / 3.14159))
+                HARMDIM.OutDT2(Ml * 2 + 1, Kk) = CSng(Int((Math.Atan(P / (Q + 0.00000000000000000001)) - ((Q < 0) * 3.14159)) * 180 / 3.14159))
             Next
         Next Ml
 		

@@ -322,12 +322,12 @@ Partial Friend Class Form1
                 For j = 0 To HARMDIM.Yuko \ 2 - 2
                     tmpY = TmpSin(0) * HTmp2(0, j) + TmpCos(0) * TmpCos2(0, j) + TmpSin(1) * HTmp2(1, j) + TmpCos(1) * TmpCos2(1, j)
                     tmpX = TmpSin(0) * TmpCos2(0, j) - TmpCos(0) * HTmp2(0, j) + TmpSin(1) * TmpCos2(1, j) - TmpCos(1) * HTmp2(1, j)
-                    ' Atan only returns -90° to 90°. A True comparison is -1 in VB, so 3 is added
+                    ' Atan only returns -90° to 90°. A True comparison is -1 in VB, so π is added
                     ' to the angle when tmpY is negative. Adding 540 and taking Mod 360 before
                     ' subtracting 180 wraps the result into -180..180; for example 30° gives
                     ' (30+540) Mod 360 - 180 = 30. The 1.0E-20 keeps the division defined when
                     ' tmpY is zero. CosC is Short, so the angle is stored in whole degrees.
-                    CosC = ((Math.Atan(tmpX / (tmpY + 1.0E-20)) - (tmpY < 0) * 3) * 180 / 3.14159 + 540) Mod 360 - 180
+                    CosC = ((Math.Atan(tmpX / (tmpY + 1.0E-20)) - (tmpY < 0) * 3.14159) * 180 / 3.14159 + 540) Mod 360 - 180
                     If Check10.Checked = False Then Print(2, "," & CosC)
                     ' The fifth-harmonic current sums must be cleared only after both the
                     ' magnitude loop and the angle loop have read them.
@@ -446,7 +446,7 @@ Partial Friend Class Form1
                 ANum = 0
                 tmp = 0
                 For j = 0 To 5
-                    If ZrCrs(0, j) > 0 Or ZrCrs(1, j) > 0 Then
+                    If ZrCrs(0, j) > 0 And ZrCrs(1, j) > 0 Then
                         ' Converts the interval between two crossings into a frequency scaled to
                         ' 50. A period of exactly Lab1OutN.Text samples gives 50. Only results
                         ' between 45 and 65 are counted.
@@ -457,8 +457,8 @@ Partial Friend Class Form1
                         End If
                     End If
                     ' Only the earlier crossing is cleared, so the latest one pairs with the next
-                    ' crossing in the following block. If no crossing follows, the large interval
-                    ' falls outside the 45..65 window.
+                    ' crossing in the following block. A period needs both crossings, so neither
+                    ' the first crossing nor a block with no new crossing gives a value.
                     ZrCrs(0, j) = 0
                 Next j
 

@@ -11,29 +11,84 @@ Public Class ControlTests
         Files.WriteHw(file, "8841", "10ms", 100, 1000, {"100V", "50V", "20V"}, data)
     End Sub
 
-    <Fact>
-    Public Sub ChannelSwapAndInvert()
+    ''' <summary>
+    ''' Opens the file, ticks Check16 and the invert of one row, converts in 生データ出力, then
+    ''' picks a channel on selector 0 and converts again; the rows of that second CSV.
+    ''' </summary>
+    Private Function MapAndConvert(file As String, picked As Short, inverted As Short) As String()()
+        Ui.Run(Sub() form.Option1(2).Checked = True)
+        Ui.Open(file)
         Ui.Run(
             Sub()
                 form.Check16.Checked = True
-                form.Combo1(0).SelectedIndex = 1
-                Assert.Equal(0, form.Combo1(1).SelectedIndex)
-            End Sub)
-        Ui.Open(file)
-        Ui.Run(Sub() form.DTLood())
-        For n = 0 To 99
-            Assert.Equal(data(n, 0), CInt(HARMDIM.Dt(n, 1)))
-            Assert.Equal(data(n, 1), CInt(HARMDIM.Dt(n, 0)))
-        Next
-        Ui.Run(
-            Sub()
-                form.Check17(2).CheckState = CheckState.Checked
+                form.Check17(inverted).CheckState = CheckState.Checked
                 form.Option2(1).PerformClick()
+                For i As Short = 0 To 2
+                    form.Text3(i).Text = "1"
+                Next
                 form.Command1.PerformClick()
-                form.Check17(2).CheckState = CheckState.Unchecked
+                form.Combo1(0).SelectedIndex = picked
+                Assert.Equal(0, form.Combo1(picked).SelectedIndex)
+                form.Command1.PerformClick()
+                form.Check17(inverted).CheckState = CheckState.Unchecked
             End Sub)
-        For n = 0 To 99
-            Assert.Equal(-data(n, 2), CInt(HARMDIM.Dt(n, 2)))
+        Return Files.Csv(IO.Path.GetDirectoryName(file) & "/17D12-34-56.csv").Skip(1).ToArray()
+    End Function
+
+    ''' <summary>Each value of the column is the file's column times the factor, to 4 places.</summary>
+    Private Shared Sub AssertColumn(rows As String()(), name As String, data As Integer(,), column As Integer, factor As Double)
+        Dim values = CsvTests.Column(rows, name)
+        For n = 0 To values.Length - 1
+            Assert.Equal(data(n, column) * factor, values(n), 4)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ChannelSwapAndInvert()
+        Dim ramp = FormatTests.Ramp(100, 3)
+        Files.WriteHw(file, "8841", "10ms", 100, 1000, {"100V", "50V", "20V"}, ramp)
+        Dim rows = MapAndConvert(file, 2, 1)
+        Ui.Run(Sub() Assert.Equal("20V/DIV", form.Label14(0).Text))
+        AssertColumn(rows, "ch1", ramp, 2, 20 / 1000)
+        AssertColumn(rows, "ch2", ramp, 1, -50 / 1000)
+        AssertColumn(rows, "ch3", ramp, 0, 100 / 1000)
+    End Sub
+
+    <Fact>
+    Public Sub ChannelSwapAndInvertOf886xFile()
+        ' Scale factors 1000 and 2000: 16 and 32 times the stored value.
+        Dim ramp = FormatTests.Ramp(20, 2)
+        Files.WriteHw(file, "8860", "10ms", 100, 1000, {"100V", "50V"}, ramp)
+        Dim rows = MapAndConvert(file, 1, 0)
+        AssertColumn(rows, "ch1", ramp, 1, -32)
+        AssertColumn(rows, "ch2", ramp, 0, 16)
+    End Sub
+
+    <Fact>
+    Public Sub ChannelSwapAndInvertMoveRmsPairs()
+        Dim ramp = FormatTests.Ramp(20, 4)
+        Dim rmsFile = IO.Path.ChangeExtension(file, "RMS")
+        Files.WriteHw(rmsFile, "8841", "1s", 1, 1000, {"100V", "50V"}, ramp, rms:=True)
+        Dim rows = MapAndConvert(rmsFile, 1, 1)
+        AssertColumn(rows, "ch1Max", ramp, 2, 50 / 1000)
+        AssertColumn(rows, "ch1min", ramp, 3, 50 / 1000)
+        AssertColumn(rows, "ch2Max", ramp, 0, -100 / 1000)
+        AssertColumn(rows, "ch2min", ramp, 1, -100 / 1000)
+    End Sub
+
+    <Fact>
+    Public Sub RmsAndLoggerTypesSelectRawDataWithItsPanels()
+        For Each type As Short In {3, 4}
+            Ui.Run(
+                Sub()
+                    form.Option1(2).Checked = True
+                    form.Option2(0).PerformClick()
+                    form.Option1(type).Checked = True
+                    Assert.True(form.Option2(1).Checked)
+                    Assert.False(form.Frame3.Visible)
+                    Assert.True(form.Frame4.Visible)
+                    Assert.True(form.Text3(0).Visible)
+                End Sub)
         Next
     End Sub
 

@@ -13,7 +13,7 @@ Public Class CsvTests
         Ui.Open(file)
     End Sub
 
-    Private Shared Function Column(rows As String()(), name As String) As Double()
+    Friend Shared Function Column(rows As String()(), name As String) As Double()
         Dim i = Array.IndexOf(rows(0), name)
         Return rows.Skip(1).Select(Function(r) Double.Parse(r(i).Trim())).ToArray()
     End Function
@@ -101,6 +101,7 @@ Public Class CsvTests
         rows = Files.Csv(IO.Path.Combine(loggerDir, "時刻統計DT.csv"))
         Assert.Equal({"測定日時", "ch1(Ave)", "ch1(Max)", "ch1(min)"}, rows(0).Take(4))
         Assert.Equal(4, rows.Length)
+        Assert.Equal({60.0, 60, 60}, Column(rows, "n"))
         ' 12:00 holds minutes 0 to 59: n·100 counts of 5 V in 20000.
         Assert.Equal({0.7375, 1.475, 0}, rows(1).Skip(1).Take(3).Select(Function(v) Math.Round(Double.Parse(v), 4)))
         Ui.Run(Sub() form.Check11.Checked = False)

@@ -8,13 +8,13 @@ Public Class FftTests
         Ui.Reset()
     End Sub
 
-    ''' <summary>ch1 = 100·sin(ωt) + 10·sin(5ωt+30°), ch2 = 100·cos(ωt), scaled 1:1.</summary>
+    ''' <summary>ch1 = 100·sin(ωt) + 10·sin(5ωt+30°), ch2 = 100·cos(ωt) + 10·sin(3ωt+120°), scaled 1:1.</summary>
     Private Shared Function TwoChannels(dir As String) As String
         Dim data(4095, 1) As Integer
         For n = 0 To 4095
             Dim wt = 2 * Math.PI * 50 * n / 6400
             data(n, 0) = CInt(Math.Round(1000 * Math.Sin(wt) + 100 * Math.Sin(5 * wt + Math.PI / 6)))
-            data(n, 1) = CInt(Math.Round(1000 * Math.Cos(wt)))
+            data(n, 1) = CInt(Math.Round(1000 * Math.Cos(wt) + 100 * Math.Sin(3 * wt + 2 * Math.PI / 3)))
         Next
         Dim file = IO.Path.Combine(dir, "A.MEM")
         Files.WriteHw(file, "8841", "50ms", 320, 100, {"10V", "10V"}, data)
@@ -54,6 +54,7 @@ Public Class FftTests
         Assert.InRange(Value(fifth(2)), 29, 31)
         Assert.InRange(Value(fundamental(3)), 99.5, 100.5)
         Assert.InRange(Math.Abs(Value(fundamental(4))), 89, 91)
+        Assert.InRange(Value(Row(rows, 150)(4)), 119, 121)
         Assert.InRange(Value(Row(rows, 100)(1)), 0, 0.1)
     End Sub
 

@@ -70,7 +70,7 @@ Friend Module Files
 
     ''' <summary>
     ''' The block chain of an 886x file: the LWBBWINF header, one SXACAWMN block of scale factors
-    ''' per channel (mantissa 1, offset 0, factor 1000), an end block, then LWBBWDAT and LXIIWBLK
+    ''' per channel (mantissa 1, offset 0, factor 1000 times the channel number), an end block, then LWBBWDAT and LXIIWBLK
     ''' before the samples, little-endian and stored as 16 times the value.
     ''' </summary>
     Private Sub Blocks886(out As IO.FileStream, data As Integer(,))
@@ -83,7 +83,7 @@ Friend Module Files
             Put(info, b + 1, "SXACAWMN")
             BitConverter.GetBytes(CShort(64)).CopyTo(info, b + 12)
             BitConverter.GetBytes(1).CopyTo(info, b + 49)
-            BitConverter.GetBytes(CShort(1000)).CopyTo(info, b + 59)
+            BitConverter.GetBytes(CShort(1000 * (c + 1))).CopyTo(info, b + 59)
         Next
         Put(info, 32 + channels * 64 + 1, "LWBBWEND")
         BitConverter.GetBytes(CShort(16)).CopyTo(info, 32 + channels * 64 + 12)

@@ -8,7 +8,7 @@ Public Class FormatTests
         Ui.Reset()
     End Sub
 
-    Private Shared Function Ramp(samples As Integer, columns As Integer) As Integer(,)
+    Friend Shared Function Ramp(samples As Integer, columns As Integer) As Integer(,)
         Dim data(samples - 1, columns - 1) As Integer
         For n = 0 To samples - 1
             For c = 0 To columns - 1

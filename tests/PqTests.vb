@@ -10,13 +10,20 @@ Public Class PqTests
 
     ''' <summary>
     ''' A balanced 50 Hz load lagging 30°, 2000 samples a second: ch1 = Vuv, ch2 = Vwv (100 V
-    ''' peak), ch3 = Iu, ch4 = Iw (50 A peak); reverse rotation exchanges v and w.
+    ''' peak), ch3 = Iu, ch4 = Iw (50 A peak); reverse rotation exchanges v and w. A fifth
+    ''' harmonic, when given, adds that many counts at 0° to each voltage and at 150° to each current.
     ''' </summary>
-    Friend Shared Function Balanced(dir As String, Optional reverse As Boolean = False, Optional samples As Integer = 400, Optional name As String = "A.MEM", Optional time As String = "12:34:56") As String
+    Friend Shared Function Balanced(dir As String, Optional reverse As Boolean = False, Optional samples As Integer = 400, Optional name As String = "A.MEM", Optional time As String = "12:34:56", Optional fifth As Integer = 0) As String
         Dim s = If(reverse, -1, 1)
         Dim file = IO.Path.Combine(dir, name)
-        Files.WriteHw(file, "8841", "50ms", 100, 1000, {"100V", "100V", "100V", "100V"},
-                      Files.Sines(samples, 2000, {1000, 1000, 500, 500}, {30 * s, 90 * s, -30, If(reverse, -150, 90)}), time:=time)
+        Dim data = Files.Sines(samples, 2000, {1000, 1000, 500, 500}, {30 * s, 90 * s, -30, If(reverse, -150, 90)})
+        Dim harmonic = Files.Sines(samples, 2000, {fifth, fifth, fifth, fifth}, {0, 0, 150, 150}, {250, 250, 250, 250})
+        For n = 0 To samples - 1
+            For c = 0 To 3
+                data(n, c) += harmonic(n, c)
+            Next
+        Next
+        Files.WriteHw(file, "8841", "50ms", 100, 1000, {"100V", "100V", "100V", "100V"}, data, time:=time)
         Return file
     End Function
 
@@ -53,7 +60,7 @@ Public Class PqTests
 
     <Fact>
     Public Sub RmsPqWithEveryOptionColumn()
-        Dim rows = Convert(Balanced(Files.NewFolder()),
+        Dim rows = Convert(Balanced(Files.NewFolder(), fifth:=20),
             Sub()
                 form.Check13.Checked = False
                 form.Check1.Checked = True
@@ -71,9 +78,13 @@ Public Class PqTests
             Assert.Contains(name, header)
         Next
         Assert.Equal(12, rows.Length)
+        ' 周波数 is the last column, and the first interval has no period to give it.
+        Assert.Equal(header.Length - 1, Array.IndexOf(header, "周波数"))
+        Assert.Equal(header.Length - 1, rows(2).Length)
         For Each row In rows.Skip(2)
-            Assert.Equal(header.Length, row.Length)
+            Assert.Equal(header.Length - If(row Is rows(2), 1, 0), row.Length)
             AssertVipq(header, row)
+            Assert.InRange(Double.Parse(row(Array.IndexOf(header, "5r1(ﾟ)"))), 149, 151)
             Near(100 / Math.Sqrt(2), row(Array.IndexOf(header, "基本(V)")))
             Near(100 / Math.Sqrt(2), row(Array.IndexOf(header, "Vuv")))
         Next

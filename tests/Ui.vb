@@ -79,10 +79,11 @@ Friend Module Ui
             Sub()
                 Dim form = Main
                 form.Show()
-                form.Option1(2).Checked = True
                 For Each box In {form.Check1, form.Check3, form.Check4, form.Check5, form.Check6, form.Check10, form.Check11, form.Check13, form.Check15, form.Check16, form.Check12(0), form.Check12(1)}
                     box.Checked = False
                 Next
+                ' After Check16, whose reset of the mapping opens the chosen file again.
+                form.Option1(2).Checked = True
                 form.Check2.Checked = True
                 form.Option2(0).PerformClick()
                 form.Text2(0).Text = "0"
