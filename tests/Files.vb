@@ -70,8 +70,9 @@ Friend Module Files
 
     ''' <summary>
     ''' The block chain of an 886x file: the LWBBWINF header, one SXACAWMN block of scale factors
-    ''' per channel (mantissa 1, offset 0, factor 1000 times the channel number), an end block, then LWBBWDAT and LXIIWBLK
-    ''' before the samples, little-endian and stored as 16 times the value.
+    ''' per channel (mantissa 1, offset 0, factor 1000 times the channel number), an end block,
+    ''' then LWBBWDAT and LXIIWBLK before the samples, little-endian and stored as 16 times the
+    ''' value.
     ''' </summary>
     Private Sub Blocks886(out As IO.FileStream, data As Integer(,))
         Dim channels = data.GetLength(1)

@@ -80,7 +80,6 @@ Public Class PqTests
         Assert.Equal(12, rows.Length)
         ' 周波数 is the last column, and the first interval has no period to give it.
         Assert.Equal(header.Length - 1, Array.IndexOf(header, "周波数"))
-        Assert.Equal(header.Length - 1, rows(2).Length)
         For Each row In rows.Skip(2)
             Assert.Equal(header.Length - If(row Is rows(2), 1, 0), row.Length)
             AssertVipq(header, row)
