@@ -311,8 +311,8 @@ Partial Friend Class Form1
             HARMDIM.Path = Mid(dlg1.FileName, 1, InStrRev(dlg1.FileName, System.IO.Path.DirectorySeparatorChar, -1))
             Label2.Text = HARMDIM.Path
             ' Pattern is the folder plus "*" plus up to four characters of extension, dot
-            ' included, e.g. "*.MEM".
-            HEN_str = HARMDIM.Path & "*" & Mid(dlg1.FileName, InStrRev(dlg1.FileName, ".", -1), 4)
+            ' included, e.g. "*.MEM"; a file without one lists the whole folder.
+            HEN_str = HARMDIM.Path & "*" & Microsoft.VisualBasic.Left(System.IO.Path.GetExtension(dlg1.FileName), 4)
 
             File_Change(Mid(dlg1.FileName, InStrRev(dlg1.FileName, System.IO.Path.DirectorySeparatorChar, -1) + 1))
 

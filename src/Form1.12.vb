@@ -79,6 +79,8 @@ Partial Friend Class Form1
                 DD = 5 * System.Math.Sqrt(3) / 3 / 1000
             End If
 
+            ' A run that fails part way still closes file 2 and restores the cursor and label.
+            Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             Label10.Text = "データ解析中"
@@ -291,10 +293,10 @@ Partial Friend Class Form1
                 If RmsFrg <> 0 And AllSelFlg = 1 Then
                     For i = 0 To Yuko - 1
                         If Label14(ch(i)).Enabled = True Then
-                            ' The sum is divided by end − start + 1. For example, samples 0 to 99
-                            ' divide by 100.
-                            OutDT2(i * 2, 0) = OutDT2(i * 2, 0) / (Val(Text2(1).Text) - Val(Text2(0).Text) + 1) * chl(i) * RData(i) / V_Div.Text
-                            OutDT2(i * 2 + 1, 0) = OutDT2(i * 2 + 1, 0) / (Val(Text2(1).Text) - Val(Text2(0).Text) + 1) * chl(i) * RData(i) / V_Div.Text
+                            ' The sum is divided by the number of samples the loop took. For
+                            ' example, samples 0 to 99 divide by 100, and in steps of 2 by 50.
+                            OutDT2(i * 2, 0) = OutDT2(i * 2, 0) / (Int((Val(Text2(1).Text) - Val(Text2(0).Text)) / CSVStep) + 1) * chl(i) * RData(i) / V_Div.Text
+                            OutDT2(i * 2 + 1, 0) = OutDT2(i * 2 + 1, 0) / (Int((Val(Text2(1).Text) - Val(Text2(0).Text)) / CSVStep) + 1) * chl(i) * RData(i) / V_Div.Text
                             For ii = 1 To 2
                                 OutDT2(i * 2, ii) = OutDT2(i * 2, ii) * chl(i) * RData(i) / V_Div.Text
                                 OutDT2(i * 2 + 1, ii) = OutDT2(i * 2 + 1, ii) * chl(i) * RData(i) / V_Div.Text
@@ -380,6 +382,7 @@ Partial Friend Class Form1
                 End If
             End If
 
+            Finally
             ' Closes file number 2 under the same Check10 condition that guards the writes.
             If Check10.Checked = False Then
                 FileClose(2)
@@ -388,6 +391,7 @@ Partial Friend Class Form1
             Label10.Visible = False
             Me.Cursor = System.Windows.Forms.Cursors.Default
             VB6.SetDefault(Command1, False)
+            End Try
         End If         '移動FFT
     End Sub
 

@@ -11,8 +11,8 @@ Partial Friend Class Form1
     ''' <summary>
     ''' Converts the file in FileName(0) and then FileName(1) to FileName(FileN_Max), writing one
     ''' CSV row per file through file number 3. The mode comes from Option2, Option1 and Check11.
-    ''' The first file also opens the output file and writes the header, so later files only append
-    ''' rows.
+    ''' The first file with data also opens the output file and writes the header, so later files
+    ''' only append rows.
     ''' </summary>
     Private Sub Command3_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command3.Click
         Dim UP As Integer
@@ -38,9 +38,14 @@ Partial Friend Class Form1
 
         Call File_Change(FileName(0))
 
-        ' Ksu is the length of the file named in Label1 after File_Change; a zero-length file
-        ' skips conversion and output.
+        ' Ksu is the length of the file named in Label1 after File_Change. Zero-length files
+        ' at the front are passed over, so the first file with data opens the output.
         Ksu = FileLen(Label1.Text)
+        Do While Ksu = 0 And trg < FileN_Max
+            trg = trg + 1
+            Call File_Change(FileName(trg))
+            Ksu = FileLen(Label1.Text)
+        Loop
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Label10.Text = "データ変換中"
@@ -221,9 +226,9 @@ Partial Friend Class Form1
         End If
 
         ' Rows for the remaining files are appended to file number 3, which handling the first
-        ' file opened.
+        ' file with data opened.
         If FileN_Max > 0 Then
-            For trg = 1 To FileN_Max
+            For trg = trg + 1 To FileN_Max
                 System.Windows.Forms.Application.DoEvents()
                 Call File_Change(FileName(trg))
                 Ksu = FileLen(Label1.Text)

@@ -6,9 +6,9 @@ Partial Friend Class Form1
 	Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Converts HARMDIM.FileName(0) through FileName(FileN_Max) into one CSV. File 0 writes the
-    ''' header and the first row. Later files append rows to file number 3, which stays open until
-    ''' the end of this method.
+    ''' Converts HARMDIM.FileName(0) through FileName(FileN_Max) into one CSV. The first file with
+    ''' data writes the header and the first row. Later files append rows to file number 3, which
+    ''' stays open until the end of this method.
     ''' </summary>
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim str(2) As String
@@ -19,9 +19,14 @@ Partial Friend Class Form1
         ' AllSelFlg stays 1 for the whole batch and is cleared at the end.
         AllSelFlg = 1
         File_Change(HARMDIM.FileName(0))
-        ' A zero-length file writes no header and no first row.
+        ' A zero-length file writes no header and no first row; the next file with data does.
         Dim leng As Integer = FileLen(Label1.Text)
         Dim j, k, l, r As Short
+        Do While leng = 0 And r < HARMDIM.FileN_Max
+            r = r + 1
+            File_Change(HARMDIM.FileName(r))
+            leng = FileLen(Label1.Text)
+        Loop
         Dim y As Short
         Cursor = System.Windows.Forms.Cursors.WaitCursor
         Label10.Text = "データ変換中"
@@ -201,10 +206,11 @@ Partial Friend Class Form1
             End If
         End If
 
-        ' These rows go into the file opened for file 0 and must keep its column order.
+        ' These rows go into the file opened for the first file with data and must keep its
+        ' column order.
         If HARMDIM.FileN_Max > 0 Then
 
-            For r = 1 To HARMDIM.FileN_Max
+            For r = r + 1 To HARMDIM.FileN_Max
                 Application.DoEvents()
                 File_Change(HARMDIM.FileName(r))
                 leng = FileLen(Label1.Text)
@@ -343,8 +349,6 @@ Partial Friend Class Form1
             Next
             FileClose(3)
         ElseIf Option2(1).Checked = True And Option1(4).Checked = True And Check11.CheckState = 1 Then
-            ' Command1_Click runs once more here, before the file is opened.
-            Command1_Click(Command1, New System.EventArgs())
             If VB.Right(HARMDIM.Path, 1) = "\" Then
                 FileOpen(3, HARMDIM.Path + "時刻統計DT.csv", OpenMode.Output)
             Else

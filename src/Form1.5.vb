@@ -26,7 +26,7 @@ Partial Friend Class Form1
     ''' <summary>
     ''' Reads the header of the chosen file through file number 1 and fills the readouts. The format
     ''' is chosen from the first nine bytes or from the first header record. File 1 is closed on
-    ''' every path that ends normally.
+    ''' every path.
     ''' </summary>
     Sub File_Change(ByVal FileNem As String)
         Dim i As Short, k As Short
@@ -51,6 +51,8 @@ Partial Friend Class Form1
         End If
         LogecN = 0
         FileOpen(1, Label1.Text, OpenMode.Binary)
+        ' A header field that fails to parse still closes file 1.
+        Try
         Dim wk = New String(" ", 9)
         ' FileGet fills exactly as many bytes as the string already holds, so each buffer is sized
         ' with spaces before it is read.
@@ -392,7 +394,9 @@ Partial Friend Class Form1
             ' unchanged.
             SamplTim = Val(Mid(Label15(2).Text, 1, 3)) / ms / T_Div.Text
         End If
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
         ' The last sample index is one less than the sample count. Text2(1) is left as entered
         ' while AllSelFlg is nonzero.
         If AllSelFlg = 0 Then Text2(1).Text = Val(LabASn.Text) - 1

@@ -49,6 +49,8 @@ Partial Friend Class Form1
 
         Dim working As Integer
         FileOpen(1, Label1.Text, OpenMode.Binary)
+        ' A read that fails part way still closes file 1 and restores the cursor and label.
+        Try
 
         '全波形
         If Tip = 40 Then
@@ -303,7 +305,11 @@ Partial Friend Class Form1
         End If
 
         '=================================================================================
-        FileClose(1)
+        Finally
+            FileClose(1)
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            Label10.Visible = False
+        End Try
 
         ' The order of the tests matters: a label holding both "mV" and "A" takes the mV
         ' branch.

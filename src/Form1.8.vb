@@ -421,10 +421,10 @@ Partial Friend Class Form1
             End If
 
             ' Sum1 is reported as an RMS value, while Sum2 is reported as a mean.
-            If Check12(0).CheckState = 1 Then
+            If Check12(0).CheckState = 1 And Check10.Checked = False Then
                 Print(2, "," & Math.Sqrt(Sum1 / Lab1OutN.Text))
             End If
-            If Check12(1).CheckState = 1 Then
+            If Check12(1).CheckState = 1 And Check10.Checked = False Then
                 Print(2, "," & Sum2 / Lab1OutN.Text)
             End If
 
@@ -437,7 +437,7 @@ Partial Friend Class Form1
                     ' low four bits come out reversed. For example, raw 1 gives 8 and raw 12 gives
                     ' 3. Bits above &H8 are ignored.
                     lgc = ((lgc And &H8) > 0) * -1 + ((lgc And &H4) > 0) * -2 + ((lgc And &H2) > 0) * -4 + ((lgc And &H1) > 0) * -8
-                    Print(2, "," & lgc)
+                    If Check10.Checked = False Then Print(2, "," & lgc)
                 Next PhNum
             End If
 

@@ -108,10 +108,10 @@ Public Class CsvTests
     End Sub
 
     ''' <summary>A folder of two P-Q files, the first one opened in 実効値演算.</summary>
-    Private Function TwoBalancedFiles() As String
+    Private Function TwoBalancedFiles(Optional logic As Byte() = Nothing) As String
         Dim dir = Files.NewFolder()
-        PqTests.Balanced(dir, name:="A.MEM", time:="10:00:00")
-        PqTests.Balanced(dir, name:="B.MEM", time:="11:00:00")
+        PqTests.Balanced(dir, name:="A.MEM", time:="10:00:00", logic:=logic)
+        PqTests.Balanced(dir, name:="B.MEM", time:="11:00:00", logic:=logic)
         Open(IO.Path.Combine(dir, "A.MEM"))
         Ui.Run(Sub() PqTests.PqMode(form))
         Return dir
@@ -132,11 +132,46 @@ Public Class CsvTests
             Assert.All(Column(rows, name), Sub(v) Assert.InRange(v, 70.3, 71.1))
         Next
         Assert.All(Column(rows, "Q1(Ave)"), Sub(v) Assert.InRange(v, 2.15, 2.18))
+
+        ' An empty file listed first hands the header to the next file with data.
+        Dim first As String = Nothing
+        Ui.Run(Sub() first = CStr(form.ListBox1.Items(0)))
+        IO.File.WriteAllBytes(IO.Path.Combine(dir, first), {})
+        Ui.Run(Sub() form.Command3.PerformClick())
+        rows = Files.Csv(IO.Path.Combine(dir, "PQp-pDT.csv"))
+        Assert.Equal(2, rows.Length)
+        Assert.InRange(Column(rows, " V(Ave)")(0), 70.3, 71.1)
+    End Sub
+
+    <Fact>
+    Public Sub BatchOfRmsFilesAveragesTheSamplesOfTheStep()
+        Dim dir = Files.NewFolder()
+        Dim data = FormatTests.Ramp(10, 4)
+        Files.WriteHw(IO.Path.Combine(dir, "A.RMS"), "8841", "1s", 1, 1000, {"100V", "50V"}, data, rms:=True)
+        Files.WriteHw(IO.Path.Combine(dir, "B.RMS"), "8841", "1s", 1, 1000, {"100V", "50V"}, data, rms:=True, time:="13:00:00")
+        Open(IO.Path.Combine(dir, "A.RMS"))
+        Dim leave = GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Ui.Run(
+            Sub()
+                form.Text3(0).Text = "1"
+                form.Text3(1).Text = "1"
+                form.Text4.Text = "2"
+                leave.Invoke(form.Text4, {EventArgs.Empty})
+                form.Command3.PerformClick()
+                form.Text4.Text = "1"
+                leave.Invoke(form.Text4, {EventArgs.Empty})
+            End Sub)
+        Dim rows = Files.Csv(IO.Path.Combine(dir, "Rms統計DT.csv"))
+        Assert.Equal(3, rows.Length)
+        ' Samples 0, 2, 4, 6 and 8 of 100 + n, scaled by 100/1000.
+        Assert.Equal({10.4, 10.4}, Column(rows, "ch1Max(Ave)").Select(Function(v) Math.Round(v, 4)))
+        Assert.Equal({10.8, 10.8}, Column(rows, "ch1Max(Max)").Select(Function(v) Math.Round(v, 4)))
+        Assert.Equal({19.6, 19.6}, Column(rows, "ch1min(Ave)").Select(Function(v) Math.Round(v, 4)))
     End Sub
 
     <Fact>
     Public Sub BatchWithStatisticsOnlyAndCompensationColumns()
-        Dim dir = TwoBalancedFiles()
+        Dim dir = TwoBalancedFiles(New Byte(399) {})
         Ui.Run(
             Sub()
                 form.Check13.Checked = True

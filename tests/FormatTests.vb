@@ -82,14 +82,24 @@ Public Class FormatTests
 
     <Fact>
     Public Sub ReadsEachHwModel()
+        Dim data = Ramp(25, 3)
+        Dim file = IO.Path.Combine(Files.NewFolder(), "A.MEM")
         For Each model In {"8835", "8847", "MR8880", "8860"}
-            Dim dir = Files.NewFolder()
-            Dim data = Ramp(25, 3)
-            Files.WriteHw(IO.Path.Combine(dir, "A.MEM"), model, "10ms", 100, 1000, {"100V", "50V", "20V"}, data)
-            Load(IO.Path.Combine(dir, "A.MEM"))
+            Files.WriteHw(file, model, "10ms", 100, 1000, {"100V", "50V", "20V"}, data)
+            Load(file)
             Ui.Run(Sub() Assert.Equal(model, form.Label15(4).Text))
             AssertColumns(data)
         Next
+
+        ' A truncated file fails to load, and leaves the next file free to open and load.
+        Files.WriteHw(file, "8841", "10ms", 100, 1000, {"100V", "50V", "20V"}, data)
+        Dim whole = IO.File.ReadAllBytes(file)
+        IO.File.WriteAllBytes(file, whole.Take(whole.Length - 2).ToArray())
+        Assert.ThrowsAny(Of Exception)(Sub() Load(file))
+        Ui.Run(Sub() Assert.Equal(Cursors.Default, form.Cursor))
+        IO.File.WriteAllBytes(file, whole)
+        Load(file)
+        AssertColumns(data)
     End Sub
 
     <Fact>

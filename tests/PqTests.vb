@@ -12,8 +12,9 @@ Public Class PqTests
     ''' A balanced 50 Hz load lagging 30°, 2000 samples a second: ch1 = Vuv, ch2 = Vwv (100 V
     ''' peak), ch3 = Iu, ch4 = Iw (50 A peak); reverse rotation exchanges v and w. A fifth
     ''' harmonic, when given, adds that many counts at 0° to each voltage and at 150° to each current.
+    ''' Logic bytes, when given, follow the samples.
     ''' </summary>
-    Friend Shared Function Balanced(dir As String, Optional reverse As Boolean = False, Optional samples As Integer = 400, Optional name As String = "A.MEM", Optional time As String = "12:34:56", Optional fifth As Integer = 0) As String
+    Friend Shared Function Balanced(dir As String, Optional reverse As Boolean = False, Optional samples As Integer = 400, Optional name As String = "A.MEM", Optional time As String = "12:34:56", Optional fifth As Integer = 0, Optional logic As Byte() = Nothing) As String
         Dim s = If(reverse, -1, 1)
         Dim file = IO.Path.Combine(dir, name)
         Dim data = Files.Sines(samples, 2000, {1000, 1000, 500, 500}, {30 * s, 90 * s, -30, If(reverse, -150, 90)})
@@ -23,7 +24,7 @@ Public Class PqTests
                 data(n, c) += harmonic(n, c)
             Next
         Next
-        Files.WriteHw(file, "8841", "50ms", 100, 1000, {"100V", "100V", "100V", "100V"}, data, time:=time)
+        Files.WriteHw(file, "8841", "50ms", 100, 1000, {"100V", "100V", "100V", "100V"}, data, logic:=logic, time:=time)
         Return file
     End Function
 
