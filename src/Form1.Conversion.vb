@@ -15,7 +15,6 @@ Partial Friend Class Form1
             ch移動FFT()
         Else
 
-            Dim DD As Single
             Dim i As Short
             Dim k As Short
             Dim ii As Short
@@ -71,12 +70,6 @@ Partial Friend Class Form1
                 'デュアルスコープ波形表示を起動する
                 Call Form02.Show()
                 Call Form02.Hide()
-            End If
-            If Option4(1).Checked = True Then
-                ' This is about ±0.002887 (5·√3/3/1000). Option4(1) selects the negative sign.
-                DD = -5 * System.Math.Sqrt(3) / 3 / 1000
-            Else
-                DD = 5 * System.Math.Sqrt(3) / 3 / 1000
             End If
 
             ' A run that fails part way still closes file 2 and restores the cursor and label.

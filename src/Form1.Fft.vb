@@ -22,7 +22,6 @@ Partial Friend Class Form1
 		Dim BnkNum As Integer
 		Dim Sign As Short
 		Dim DnUpN As Single
-		Dim C1() As Object
 
         ' Kk ends as the largest exponent with 2^Kk <= LabASn. For example, LabASn 5000 gives Kk
         ' 12 and BnkNum 4096. A value below 2 gives Kk 0.
@@ -100,7 +99,6 @@ Partial Friend Class Form1
         ReDim HARMDIM.Br(BnkNum)
         ReDim HARMDIM.Wr(CInt(BnkNum / 2))
         ReDim HARMDIM.Wi(CInt(BnkNum / 2))
-        ReDim C1(BnkNum + 1)
         ReDim HARMDIM.FFTi(BnkNum)
         ReDim HARMDIM.FFTr(BnkNum)
         ' OutDT2 column 0 holds the summed voltage spectrum and column 1 the voltage RMS spectrum.
@@ -269,7 +267,6 @@ Partial Friend Class Form1
         Dim GyouSu As Short
         Dim Kk As Integer
         Dim BnkNum As Integer
-        Dim C1() As Object
 
 
         Kk = 0
@@ -293,7 +290,6 @@ Partial Friend Class Form1
         ReDim HARMDIM.Br(BnkNum)
         ReDim HARMDIM.Wr(CInt(BnkNum / 2))
         ReDim HARMDIM.Wi(CInt(BnkNum / 2))
-        ReDim C1(BnkNum + 1)
         ReDim HARMDIM.FFTi(BnkNum)
         ReDim HARMDIM.FFTr(BnkNum)
         ' Column Ml*2 holds each channel's amplitude and Ml*2+1 its phase.

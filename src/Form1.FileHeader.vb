@@ -32,7 +32,6 @@ Partial Friend Class Form1
         Dim i As Short, k As Short
         Dim PH As Short
         Dim PalCh As String
-        Dim Sho1 As Short
         Dim m As Short
         Dim n As Short
         Dim Piece As Short
@@ -45,10 +44,6 @@ Partial Friend Class Form1
         Label1.Text = Path & "\" & FileNem
 
         'データファイルオープン
-        Sho1 = InStr(Label1.Text, ".")
-        If Sho1 = 0 Then
-            Sho1 = Len(Label1.Text) + 1
-        End If
         LogecN = 0
         FileOpen(1, Label1.Text, OpenMode.Binary)
         ' A header field that fails to parse still closes file 1.
@@ -434,7 +429,6 @@ Partial Friend Class Form1
 #enable Warning
         ' This local Yuko is only a loop counter and hides the Yuko that File_Change sets.
         Dim Yuko As Short
-        Dim ansr As Short
 
         Visible = True
         Dim msg As String
@@ -447,7 +441,7 @@ Partial Friend Class Form1
         msg = msg & Chr(13) & "基本波分や第５調波の計算機能は50Hzの限定機能となります。"
         msg = msg & Chr(13) & Chr(13) & "このソフトは、サンプル社開発部の山田が作りました。"
         msg = msg & Chr(13) & Chr(13) & "取説は、http://manual.example/"
-        ansr = MsgBox(msg, vbOKOnly, "ソフトウェアについて")
+        MsgBox(msg, vbOKOnly, "ソフトウェアについて")
 
         CSVStep = 1
         Text6.Text = Year(Now)

@@ -15,10 +15,9 @@ Partial Friend Class Form1
     ''' only append rows.
     ''' </summary>
     Private Sub Command3_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command3.Click
-        Dim UP As Integer
         Dim chh(2) As String
         Dim i As Short
-        Dim v_co, n_c, j As Short
+        Dim n_c, j As Short
         Dim trg As Short
         Dim Ksu As Integer
         Dim i3 As Short
@@ -232,11 +231,6 @@ Partial Friend Class Form1
                 System.Windows.Forms.Application.DoEvents()
                 Call File_Change(FileName(trg))
                 Ksu = FileLen(Label1.Text)
-
-                k = InStr(Label1.Text, ".")
-                If k = 0 Then
-                    k = Len(Label1.Text) + 1
-                End If
 
                 If Ksu > 0 Then
                     HARMDIM.chk = 0

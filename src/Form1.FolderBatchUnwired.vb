@@ -214,8 +214,6 @@ Partial Friend Class Form1
                 Application.DoEvents()
                 File_Change(HARMDIM.FileName(r))
                 leng = FileLen(Label1.Text)
-                y = InStr(Label1.Text, ".")
-                If y = 0 Then y = Len(Label1.Text) + 1
                 If leng > 0 Then
 
                     HARMDIM.chk = 0

@@ -6,29 +6,17 @@ Partial Friend Class Form1
 	
 	Public Sub ch移動FFT()
 		Dim Bibun As Single
-		Dim i, Pt, Pt_Max As Integer
+		Dim Pt, Pt_Max As Integer
 		Dim Ai, Ar As Short
 		Dim re, im As Single
 		Dim DataD As Single
         Dim FFT_zahyou As Single
-        Dim loq, loq2, TIMS As Single
 		Dim fn As Short
-		Dim FFT_Max, loop_cou, loopv2 As Integer
+		Dim FFT_Max, loop_cou As Integer
 		Dim FFT_N As Short
-		Dim TempOrg As String
-		Dim ave_temp As Single
-        Dim buf_p, buf_M As Short
+        Dim buf_p As Short
         Dim nyuuryoku(15) As Single
-		
-		Dim buf As String
-		Dim Wt As Integer
-		Dim beforeTime As Date
-        Dim Sbuf As String
         Dim SampCnt As Integer
-        Dim buf_p_now, buf_p_str As Short
-        Dim D As Single
-        Dim FFF, FFFF As String
-        Dim pv_str As Single
 
         ' Reloads data only when the selected file differs from the one already loaded.
         If HARMDIM.LoodFile <> Label1.Text Then
@@ -50,20 +38,16 @@ Partial Friend Class Form1
         FFT_N = Val(Text11.Text)
         ' For example, FFT_N = 10 gives a 1024-point transform.
         FFT_Max = 2 ^ FFT_N
-        loopv2 = (HARMDIM.ChN - 2) \ 2
         ReDim HARMDIM.Br(FFT_Max)
         ReDim HARMDIM.Wr(FFT_Max / 2)
         ReDim HARMDIM.Wi(FFT_Max / 2)
-        Dim C(FFT_Max + 1) As Object
         ReDim HARMDIM.FFTi(FFT_Max)
         ReDim HARMDIM.FFTr(FFT_Max)
         Dim FFT_v As Double
         Dim CSVstr As String
         Dim c_bun As Short
         Dim ch_hen As Short
-        Dim str As String
         Dim oveflg As Short
-        Dim rectime, shoushun As Single
 
 
         If Int((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)) > UBound(HARMDIM.OutDT2, 1) Or UBound(HARMDIM.OutDT2, 2) < 2 Then
@@ -295,11 +279,9 @@ Partial Friend Class Form1
     End Sub
 	
 	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-		Dim ttxt As String
 		Dim ch_hen As Short
         Dim dlg1 As New OpenFileDialog
         Dim HEN_str As String
-        Dim buf_MOJI As String
 
         dlg1.Title = "測定データの読み込み"
         dlg1.Filter = "メモハイ波形ファイル|*.MEM;*.WEV|実効値ファイル|*.RMS|すべてのファイル|*.*"

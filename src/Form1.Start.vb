@@ -94,8 +94,7 @@ Partial Friend Class Form1
 		MR = MR & Constants.vbCr & Constants.vbCr & "このソフトは、架空工業㈱総合研究所NW技術G山田が作りました。"
 		MR = MR & Constants.vbCr & Constants.vbCr & "取説は、http://manual.example/Harm/"
 		
-		Dim hhh As Short
-		hhh = MsgBox(MR, MsgBoxStyle.OkOnly, "ソフトウェアについて")
+		MsgBox(MR, MsgBoxStyle.OkOnly, "ソフトウェアについて")
 		
 		'110221
 		CSVStep = 1 '配列の時間間隔

@@ -78,9 +78,9 @@ Module HARMDIM
 		
 		' In-place radix-2 butterflies over 2^l0 points. For a result in natural order the input
 		' must already be bit-reversed, and Wr/Wi need at least 2^(l0-1) entries.
-		Dim b0, b1, nb, Bn, be, bf, k As Integer
+		Dim be, bf, k As Integer
 		Dim n, m2, n3, n4 As Integer
-		Dim L8, FR, FI, a, CS1, SN1 As Single
+		Dim L8, FR, FI, CS1, SN1 As Single
 		
 		For L8 = 0 To l0 - 1 '0～10(FFTB-1)
 			
