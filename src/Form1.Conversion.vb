@@ -228,7 +228,7 @@ Partial Friend Class Form1
 
                 ''【令和4年度P-19-07】ㇵｰﾄﾞ改修 '' 2022.09.28(START)=========================
                 If Val(Text2(0).Text) < 0 Then
-                    Text2(0).Text = CStr(0)
+                    Text2(0).Text = "0"
                 End If
                 If Val(Text2(1).Text) >= CDbl(LabASn.Text) Then
                     Text2(1).Text = CStr(CDbl(LabASn.Text) - 1)

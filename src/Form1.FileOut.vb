@@ -66,17 +66,17 @@ Partial Friend Class Form1
         If Option3.Item(0).Checked = True Then
             ' With Option3(0) the three line sums are averaged before the root; otherwise their
             ' plain sum is used.
-            Flik = CSng(Math.Sqrt((VAMp(0) + VAMp(1) + VAMp(2)) / 3 / Lab1OutN.Text))
+            Flik = Math.Sqrt((VAMp(0) + VAMp(1) + VAMp(2)) / 3 / Lab1OutN.Text)
         Else
-            Flik = CSng(Math.Sqrt((VAMp(0) + VAMp(1) + VAMp(2)) / Lab1OutN.Text))
+            Flik = Math.Sqrt((VAMp(0) + VAMp(1) + VAMp(2)) / Lab1OutN.Text)
         End If
         ' Converts the root value to volts: divide by the per-division count in V_Div, multiply by
         ' the range in Text7(0).
-        I = CSng(Flik / V_Div.Text * Text7.Item(0).Text)
+        I = Flik / V_Div.Text * Text7.Item(0).Text
         ' Check10 only stops file output. Totals and extremes are still updated.
         If Check10.Checked = False Then
             ' Row time is J times the interval in Text1, divided by 1000.
-            Print(2, CStr(J * Val(Text1.Text) / 1000) & ",")
+            Print(2, J * Val(Text1.Text) / 1000 & ",")
             Print(2, I)
         End If
         ' Each tracked array holds the running total in slot 0, the maximum in 1 and the minimum
@@ -96,11 +96,11 @@ Partial Friend Class Form1
         '######################################################
         For Ik = 0 To HARMDIM.Yuko \ 2 - 2
             ' I,P,Q
-            Fliw = CSng(Math.Sqrt((IAMpm(0, Ik) + IAMpm(1, Ik) + IAMpm(2, Ik)) / 3 / Lab1OutN.Text))
+            Fliw = Math.Sqrt((IAMpm(0, Ik) + IAMpm(1, Ik) + IAMpm(2, Ik)) / 3 / Lab1OutN.Text)
             ' Current uses its own range, Text7(Ik + 1), and the 0.2 factor. The power lines below
             ' reuse both.
-            I = CSng(Fliw / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2)
-            If Check10.Checked = False Then Print(2, "," & CStr(I))
+            I = Fliw / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2
+            If Check10.Checked = False Then Print(2, "," & I)
             If AllSelFlg = 1 Then
                 If J = 0 Then
                     For k = 0 To 2
@@ -116,11 +116,11 @@ Partial Friend Class Form1
         For Ik = 0 To HARMDIM.Yuko \ 2 - 2
             ' Active power is divided by 1000. Reactive power on the next line uses Qts instead of
             ' the 0.2 and 1000 factors.
-            I = CSng((PAMpm(Ik, 0) + PAMpm(Ik, 1) + PAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000)
-            Qv = CSng((QAMpm(Ik, 0) + QAMpm(Ik, 1) + QAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts)
+            I = (PAMpm(Ik, 0) + PAMpm(Ik, 1) + PAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000
+            Qv = (QAMpm(Ik, 0) + QAMpm(Ik, 1) + QAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts
             If Check10.Checked = False Then
-                Print(2, "," & CStr(I))
-                Print(2, "," & CStr(Qv))
+                Print(2, "," & I)
+                Print(2, "," & Qv)
             End If
             If AllSelFlg = 1 Then
                 If J = 0 Then
@@ -148,11 +148,11 @@ Partial Friend Class Form1
             If Check10.Checked = False Then
                 ' Per-phase columns are written only when Check6 is checked. They follow all the
                 ' combined harmonic columns.
-                Print(2, "," & CStr(CDbl(Math.Sqrt(VAMp(0) / Lab1OutN.Text)) / V_Div.Text * Text7.Item(0).Text) & "," & CStr(CDbl(Math.Sqrt(VAMp(1) / Lab1OutN.Text)) / V_Div.Text * Text7.Item(0).Text) & "," & CStr(CDbl(Math.Sqrt(VAMp(2) / Lab1OutN.Text)) / V_Div.Text * Text7.Item(0).Text))
+                Print(2, "," & Math.Sqrt(VAMp(0) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text & "," & Math.Sqrt(VAMp(1) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text & "," & Math.Sqrt(VAMp(2) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text)
                 For Ik = 0 To HARMDIM.Yuko \ 2 - 2
-                    Print(2, "," & CStr(CDbl(Math.Sqrt(IAMpm(0, Ik) / Lab1OutN.Text)) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2) & "," & CStr(CDbl(Math.Sqrt(IAMpm(1, Ik) / Lab1OutN.Text)) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2) & "," & CStr(CDbl(Math.Sqrt(IAMpm(2, Ik) / Lab1OutN.Text)) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2))
+                    Print(2, "," & Math.Sqrt(IAMpm(0, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2 & "," & Math.Sqrt(IAMpm(1, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2 & "," & Math.Sqrt(IAMpm(2, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2)
                     For k = 0 To 2
-                        Print(2, "," & CStr(CDbl((PAMpm(Ik, k) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000))))
+                        Print(2, "," & PAMpm(Ik, k) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000)
                     Next k
                     For k = 0 To 2
                         Print(2, "," & (QAMpm(Ik, k) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts))
@@ -161,7 +161,7 @@ Partial Friend Class Form1
             End If
             If AllSelFlg = 1 Then
                 For Ph = 0 To 2
-                    I = CSng(Math.Sqrt(VAMp(Ph) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text)
+                    I = Math.Sqrt(VAMp(Ph) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text
                     If J = 0 Then
                         For k = 0 To 2
                             V3AMm(Ph, k) = I
@@ -172,7 +172,7 @@ Partial Friend Class Form1
                         If V3AMm(Ph, 2) > I Then V3AMm(Ph, 2) = I
                     End If
                     For Ik = 0 To HARMDIM.Yuko \ 2 - 2
-                        I = CSng(Math.Sqrt(IAMpm(Ph, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2)
+                        I = Math.Sqrt(IAMpm(Ph, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2
                         If J = 0 Then
                             For k = 0 To 2
                                 I3AMm(Ph, Ik, k) = I
@@ -182,7 +182,7 @@ Partial Friend Class Form1
                             If I3AMm(Ph, Ik, 1) < I Then I3AMm(Ph, Ik, 1) = I
                             If I3AMm(Ph, Ik, 2) > I Then I3AMm(Ph, Ik, 2) = I
                         End If
-                        I = CSng(PAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000)
+                        I = PAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000
                         If J = 0 Then
                             For k = 0 To 2
                                 P3AMm(Ph, Ik, k) = I
@@ -192,7 +192,7 @@ Partial Friend Class Form1
                             If P3AMm(Ph, Ik, 1) < I Then P3AMm(Ph, Ik, 1) = I
                             If P3AMm(Ph, Ik, 2) > I Then P3AMm(Ph, Ik, 2) = I
                         End If
-                        Qv = CSng(QAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts)
+                        Qv = QAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts
                         If J = 0 Then
                             For k = 0 To 2
                                 Q3AMm(Ph, Ik, k) = Qv
@@ -208,8 +208,8 @@ Partial Friend Class Form1
         End If
         ' The monitor channel is written as a root value, while Vp on the next line is written
         ' without a root.
-        If Check12.Item(0).CheckState = System.Windows.Forms.CheckState.Checked And Check10.Checked = False Then Print(2, "," & CStr(Math.Sqrt(Monita / Lab1OutN.Text)))
-        If Check12.Item(1).CheckState = System.Windows.Forms.CheckState.Checked And Check10.Checked = False Then Print(2, "," & CStr(Vp / Lab1OutN.Text))
+        If Check12.Item(0).CheckState = System.Windows.Forms.CheckState.Checked And Check10.Checked = False Then Print(2, "," & Math.Sqrt(Monita / Lab1OutN.Text))
+        If Check12.Item(1).CheckState = System.Windows.Forms.CheckState.Checked And Check10.Checked = False Then Print(2, "," & Vp / Lab1OutN.Text)
         If LogecN <> 0 Then
             For Ph = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
                 ' Logic channels sit in the columns after the first Yuko columns of Dt. The sample
@@ -219,7 +219,7 @@ Partial Friend Class Form1
                 ' negative weight adds 1, 2, 4 or 8. Example: 12 (8+4) becomes 1+2 = 3, and 1
                 ' becomes 8. Higher bits are dropped.
                 ap = ((ap And 8) > 0) * -1 + ((ap And 4) > 0) * -2 + ((ap And 2) > 0) * -4 + ((ap And 1) > 0) * -8
-                If Check10.Checked = False Then Print(2, "," & CStr(ap))
+                If Check10.Checked = False Then Print(2, "," & ap)
             Next Ph
         End If
         If Check10.Checked = False Then PrintLine(2, "")

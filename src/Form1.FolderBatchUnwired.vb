@@ -73,7 +73,7 @@ Partial Friend Class Form1
                     ' This adds 201 columns labelled 49 to 51 in steps of 0.01. j = -100 gives 49,
                     ' and j = 100 gives 51.
                     For j = -100 To 100
-                        Print(3, "," & CStr(j / 100 + 50))
+                        Print(3, "," & j / 100 + 50)
                     Next
                 End If
                 ' Print adds no line break, so every field above lands on one line until

@@ -32,7 +32,7 @@ Partial Friend Class Form1
         Application.DoEvents()
 
         For buf_p = 0 To 15
-            nyuuryoku(buf_p) = CSng(Val(Text3(buf_p).Text))
+            nyuuryoku(buf_p) = Val(Text3(buf_p).Text)
         Next buf_p
 
         FFT_N = Val(Text11.Text)
@@ -53,7 +53,7 @@ Partial Friend Class Form1
         If Int((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)) > UBound(HARMDIM.OutDT2, 1) Or UBound(HARMDIM.OutDT2, 2) < 2 Then
             ' ReDim without Preserve zeroes every accumulator. Column 0 holds the current window,
             ' column 1 the running sum, and column 2 the running maximum.
-            ReDim HARMDIM.OutDT2(CInt((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)), 2)
+            ReDim HARMDIM.OutDT2((Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text), 2)
             If AllSelFlg = 1 Then
                 ' Each channel gets its own summary file, truncated and given a header here. Every
                 ' processed data file later appends one row of Ave/Max pairs to it.
@@ -196,7 +196,7 @@ Partial Friend Class Form1
 
 
                 If Check10.Checked = False Then
-                    Print(2, CStr(Val(Text12.Text) * loop_cou) & "," & CStr(oveflg))
+                    Print(2, Val(Text12.Text) * loop_cou & "," & oveflg)
                 End If
 
                 SampCnt = SampCnt + 1
@@ -243,7 +243,7 @@ Partial Friend Class Form1
                 End If
 
                 Print(3, Microsoft.VisualBasic.Right(Label15(0).Text, 2) & "D" & VB6.Format(CDate(Label15(1).Text), "hh-mm-SS") & ".csv")
-                Print(3, "," & CStr(System.DateTime.FromOADate(DateValue(Label15(0).Text).ToOADate + TimeValue(Label15(1).Text).ToOADate)))
+                Print(3, "," & System.DateTime.FromOADate(DateValue(Label15(0).Text).ToOADate + TimeValue(Label15(1).Text).ToOADate))
 
                 If Check14.CheckState = CheckState.Checked Then
                     c_bun = (Val(Text10(1).Text) - Val(Text10(0).Text)) / Val(Text10(2).Text)

@@ -37,7 +37,7 @@ Partial Friend Class Form1
 		' Cp is the number of buffered windows and must round to at least 1, since slot 0 is
 		' written before the loop. With a label prefix of 50, T_Div of 100 and HARMDIM.ms of 1000,
 		' Cp = 10 / 50 * 100 / 1000 * 1000 = 20.
-		Cp = CShort(10 / VB.Val(Mid(Label15(2).Text, 1, 3)) * CDbl(T_Div.Text) / 1000 * HARMDIM.ms)
+		Cp = 10 / VB.Val(Mid(Label15(2).Text, 1, 3)) * CDbl(T_Div.Text) / 1000 * HARMDIM.ms
 		
 		Dim DciT As Single
 		Dim DciBA As Single
