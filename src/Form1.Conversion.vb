@@ -20,7 +20,7 @@ Partial Friend Class Form1
             Dim ii As Short
             Dim X As Single
             Dim jDay As Double
-            Dim ABB As Short
+            Dim HourSlot As Short
             ' The upper bound comes from the label text, converted implicitly. ReDim throws away
             ' any earlier contents of Sn and Cs.
             ReDim Sn(1, Lab1OutN.Text)
@@ -310,33 +310,33 @@ Partial Friend Class Form1
                     Next i
                     For X = 0 To LabASn.Text - 1
 
-                        ' ABB is the hour since 1 January of the Text6 year. For example, 2
+                        ' HourSlot is the hour since 1 January of the Text6 year. For example, 2
                         ' January 00:30 plus X × SPTime = 1800 s gives Int(24.5 + 0.5) = 25.
-                        ABB = Int((jDay - DateSerial(CInt(Text6.Text), 1, 1).ToOADate) * 24 + X * SPTime / 60 / 60)
+                        HourSlot = Int((jDay - DateSerial(CInt(Text6.Text), 1, 1).ToOADate) * 24 + X * SPTime / 60 / 60)
                         For i = 0 To Yuko - 1
                             If Label14(ch(i)).Enabled = True Then
 
                                 ' The first sample of an hour seeds sum, maximum and minimum.
                                 ' Later samples add to slot 0 and widen slots 1 and 2, so slot 0
                                 ' holds a running sum, not an average.
-                                If TokeiCunt(ABB) = 0 Then
+                                If TokeiCunt(HourSlot) = 0 Then
                                     For ii = 0 To 2
-                                        OutDT(ABB, i * 2, ii) = Dt(X, i * 2) * RData(i)
-                                        OutDT(ABB, i * 2 + 1, ii) = Dt(X, i * 2 + 1) * RData(i)
+                                        OutDT(HourSlot, i * 2, ii) = Dt(X, i * 2) * RData(i)
+                                        OutDT(HourSlot, i * 2 + 1, ii) = Dt(X, i * 2 + 1) * RData(i)
                                     Next
                                 Else
-                                    OutDT(ABB, i * 2, 0) = OutDT(ABB, i * 2, 0) + Dt(X, i * 2) * RData(i)
-                                    OutDT(ABB, i * 2 + 1, 0) = OutDT(ABB, i * 2 + 1, 0) + Dt(X, i * 2 + 1) * RData(i)
-                                    If OutDT(ABB, i * 2, 1) < Dt(X, i * 2) * RData(i) Then OutDT(ABB, i * 2, 1) = Dt(X, i * 2) * RData(i)
-                                    If OutDT(ABB, i * 2 + 1, 1) < Dt(X, i * 2 + 1) * RData(i) Then OutDT(ABB, i * 2 + 1, 1) = Dt(X, i * 2 + 1) * RData(i)
-                                    If OutDT(ABB, i * 2, 2) > Dt(X, i * 2) * RData(i) Then OutDT(ABB, i * 2, 2) = Dt(X, i * 2) * RData(i)
-                                    If OutDT(ABB, i * 2 + 1, 2) > Dt(X, i * 2 + 1) * RData(i) Then OutDT(ABB, i * 2 + 1, 2) = Dt(X, i * 2 + 1) * RData(i)
+                                    OutDT(HourSlot, i * 2, 0) = OutDT(HourSlot, i * 2, 0) + Dt(X, i * 2) * RData(i)
+                                    OutDT(HourSlot, i * 2 + 1, 0) = OutDT(HourSlot, i * 2 + 1, 0) + Dt(X, i * 2 + 1) * RData(i)
+                                    If OutDT(HourSlot, i * 2, 1) < Dt(X, i * 2) * RData(i) Then OutDT(HourSlot, i * 2, 1) = Dt(X, i * 2) * RData(i)
+                                    If OutDT(HourSlot, i * 2 + 1, 1) < Dt(X, i * 2 + 1) * RData(i) Then OutDT(HourSlot, i * 2 + 1, 1) = Dt(X, i * 2 + 1) * RData(i)
+                                    If OutDT(HourSlot, i * 2, 2) > Dt(X, i * 2) * RData(i) Then OutDT(HourSlot, i * 2, 2) = Dt(X, i * 2) * RData(i)
+                                    If OutDT(HourSlot, i * 2 + 1, 2) > Dt(X, i * 2 + 1) * RData(i) Then OutDT(HourSlot, i * 2 + 1, 2) = Dt(X, i * 2 + 1) * RData(i)
                                 End If
                             End If
                         Next i
                         ' The count rises once per sample, after all channels, so every channel in
                         ' a sample sees the same seed state.
-                        TokeiCunt(ABB) = TokeiCunt(ABB) + 1
+                        TokeiCunt(HourSlot) = TokeiCunt(HourSlot) + 1
                     Next
                 End If
             ElseIf Option2(1).Checked = True And Option1(4).Checked = True And Check11.CheckState = System.Windows.Forms.CheckState.Checked Then                      'データニュ--ス(計測器ｵﾝﾘｰ)
@@ -348,21 +348,21 @@ Partial Friend Class Form1
                     Next i
                     For X = 0 To LabASn.Text - 1
 
-                        ABB = Int((jDay - DateSerial(CInt(Text6.Text), 1, 1).ToOADate) * 24 + X * SPTime / 60 / 60)
+                        HourSlot = Int((jDay - DateSerial(CInt(Text6.Text), 1, 1).ToOADate) * 24 + X * SPTime / 60 / 60)
                         For i = 0 To Yuko - 1
                             If Label14(ch(i)).Enabled = True Then
-                                If TokeiCunt(ABB) = 0 Then
+                                If TokeiCunt(HourSlot) = 0 Then
                                     For ii = 0 To 2
-                                        OutDT(ABB, i, ii) = Dt(X, i) * RData(i)
+                                        OutDT(HourSlot, i, ii) = Dt(X, i) * RData(i)
                                     Next
                                 Else
-                                    OutDT(ABB, i, 0) = OutDT(ABB, i, 0) + Dt(X, i) * RData(i)
-                                    If OutDT(ABB, i, 1) < Dt(X, i) * RData(i) Then OutDT(ABB, i, 1) = Dt(X, i) * RData(i)
-                                    If OutDT(ABB, i, 2) > Dt(X, i) * RData(i) Then OutDT(ABB, i, 2) = Dt(X, i) * RData(i)
+                                    OutDT(HourSlot, i, 0) = OutDT(HourSlot, i, 0) + Dt(X, i) * RData(i)
+                                    If OutDT(HourSlot, i, 1) < Dt(X, i) * RData(i) Then OutDT(HourSlot, i, 1) = Dt(X, i) * RData(i)
+                                    If OutDT(HourSlot, i, 2) > Dt(X, i) * RData(i) Then OutDT(HourSlot, i, 2) = Dt(X, i) * RData(i)
                                 End If
                             End If
                         Next
-                        TokeiCunt(ABB) = TokeiCunt(ABB) + 1
+                        TokeiCunt(HourSlot) = TokeiCunt(HourSlot) + 1
                     Next
                 End If
             ElseIf Option2(2).Checked = True Then

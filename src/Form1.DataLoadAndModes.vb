@@ -13,7 +13,7 @@ Partial Friend Class Form1
         Dim a As Short
         Dim ch2 As Short
         Dim i As Short
-        Dim HARMDIM_CH As Short
+        Dim DtCol As Short
 
         Dim b1 As Short
 
@@ -47,7 +47,7 @@ Partial Friend Class Form1
         ' can also run at this point.
         System.Windows.Forms.Application.DoEvents()
 
-        Dim working As Integer
+        Dim Sample As Integer
         FileOpen(1, Label1.Text, OpenMode.Binary)
         ' A read that fails part way still closes file 1 and restores the cursor and label.
         Try
@@ -66,7 +66,7 @@ Partial Friend Class Form1
                 ch2 = (ch2 + 1) Mod 2
             End If
             If Label14(HARMDIM.Ch(ch2)).Enabled Then
-                For working = 0 To LabASn.Text - 1
+                For Sample = 0 To LabASn.Text - 1
                     FileGet(1, KBLB(0))
                     FileGet(1, KBLB(1))
                     ' The high byte carries an offset of 8: bytes 8,0 give 0, bytes 15,255
@@ -74,8 +74,8 @@ Partial Friend Class Form1
                     a = KBLB(0) - 8
                     ' CShort(True) is -1 in VB, so a checked Check17 gives a factor of -1
                     ' (sign inverted) and an unchecked one gives 1.
-                    HARMDIM.Dt(working, HARMDIM.Ch(ch2)) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
-                Next working
+                    HARMDIM.Dt(Sample, HARMDIM.Ch(ch2)) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                Next Sample
             End If
 
             '全波形(rec normal) ＣＨ2
@@ -84,21 +84,21 @@ Partial Friend Class Form1
                 ch2 = (ch2 + 1) Mod 2
             End If
             If Label14(HARMDIM.Ch(ch2)).Enabled Then
-                For working = 0 To LabASn.Text - 1
+                For Sample = 0 To LabASn.Text - 1
                     FileGet(1, KBLB)
                     a = KBLB(0) - 8
-                    HARMDIM.Dt(working, HARMDIM.Ch(ch2)) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
-                Next working
+                    HARMDIM.Dt(Sample, HARMDIM.Ch(ch2)) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                Next Sample
             End If
 
             '全波形(rec normal) 
             For ch2 = 2 To 7
                 If Label14(HARMDIM.Ch(ch2)).Enabled Then
-                    For working = 0 To LabASn.Text - 1
+                    For Sample = 0 To LabASn.Text - 1
                         FileGet(1, KBLB)
                         a = KBLB(0) - 8
-                        HARMDIM.Dt(working, HARMDIM.Ch(ch2)) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
-                    Next working
+                        HARMDIM.Dt(Sample, HARMDIM.Ch(ch2)) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    Next Sample
                 End If
             Next ch2
 
@@ -108,15 +108,15 @@ Partial Friend Class Form1
             If LogecN > 2 Then LogecN = 2 '0.1.x.x
 
             If LogecN Then
-                For working = 0 To LabASn.Text - 1
+                For Sample = 0 To LabASn.Text - 1
                     ' Logic bytes follow every analog block, one byte per logic column per
                     ' sample.
                     For ch2 = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
                         FileGet(1, KBLB(0))
                         a = KBLB(0)
-                        HARMDIM.Dt(working, ch2) = a
+                        HARMDIM.Dt(Sample, ch2) = a
                     Next
-                Next working
+                Next Sample
             End If
 
             '全波形　筐体形式8840
@@ -126,13 +126,13 @@ Partial Friend Class Form1
             '88PW=88LHからヘッダー分の512Byteを飛ばす。
             FileGet(1, k86, 512 * hd + 1)
 
-            For working = 0 To LabASn.Text - 1
+            For Sample = 0 To LabASn.Text - 1
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
                     ' File channel k's columns (its Max/min pair in an RMS file) land in the
                     ' columns of row Ch(k).
-                    HARMDIM_CH = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
+                    DtCol = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
                     ' Samples are interleaved: sample n of column c sits at k86(c + n*Yuko*(RmsFrg+1)).
-                    HARMDIM.Dt(working, HARMDIM_CH) = HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) * (CShort(Check17(HARMDIM_CH \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(Sample, DtCol) = HARMDIM.CBLB_Int(k86(ch2 + Sample * HARMDIM.Yuko * (RmsFrg + 1))) * (CShort(Check17(DtCol \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
                 Next ch2
                 If LogecN Then
                     ' The logic bytes follow the whole analog block read into k86, one per
@@ -144,10 +144,10 @@ Partial Friend Class Form1
                     b1 = (KBLB(0) Mod 16)
                     ' After the For loop, ch2 is one past the last analog column, so the logic
                     ' lands in the first extra column.
-                    HARMDIM.Dt(working, ch2) = a
-                    If LogecN = 2 Then HARMDIM.Dt(working, ch2 + 1) = b1
+                    HARMDIM.Dt(Sample, ch2) = a
+                    If LogecN = 2 Then HARMDIM.Dt(Sample, ch2 + 1) = b1
                 End If
-            Next working
+            Next Sample
 
             '全波形　筐体形式8880又は88PS(ADの範囲が0から16384なのでオフセットをする)
         ElseIf Tip = 80 Then
@@ -156,40 +156,40 @@ Partial Friend Class Form1
             '88PW=88LHからヘッダー分の512Byteを飛ばす。
             FileGet(1, k86, 512 * hd + 1)
 
-            For working = 0 To LabASn.Text - 1
+            For Sample = 0 To LabASn.Text - 1
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
-                    HARMDIM_CH = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
+                    DtCol = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
 
                     '88PSの12bit A/DのデータレンジはD3-16392なので8192を引きます 16ステップの1chとかで
                     'D3-1024になるのでDT側で補正します　右シフトは無効で行います
 
-                    HARMDIM.Dt(working, HARMDIM_CH) = (HARMDIM.CBLB_Int(k86(ch2 + working * HARMDIM.Yuko * (RmsFrg + 1))) - 8192) * (CShort(Check17(HARMDIM_CH \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(Sample, DtCol) = (HARMDIM.CBLB_Int(k86(ch2 + Sample * HARMDIM.Yuko * (RmsFrg + 1))) - 8192) * (CShort(Check17(DtCol \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
 
                 Next ch2
                 If LogecN Then
                     FileGet(1, KBLB(0))
                     a = KBLB(0) \ 16
                     b1 = (KBLB(0) Mod 16)
-                    HARMDIM.Dt(working, ch2) = a
-                    If LogecN = 2 Then HARMDIM.Dt(working, ch2 + 1) = b1
+                    HARMDIM.Dt(Sample, ch2) = a
+                    If LogecN = 2 Then HARMDIM.Dt(Sample, ch2 + 1) = b1
                 End If
-            Next working
+            Next Sample
 
         ElseIf Tip = 47 Then
             ReDim k86((LabASn.Text - 1) * HARMDIM.Yuko + HARMDIM.Yuko - 1)
             '88PW=88LHからヘッダー分の512Byteを飛ばす。
             FileGet(1, k86, 512 * hd + 1)
 
-            For working = 0 To LabASn.Text - 1
+            For Sample = 0 To LabASn.Text - 1
                 ' Only channels 0 to ChN are decoded for this model.
                 For ch2 = 0 To HARMDIM.ChN
-                    HARMDIM_CH = HARMDIM.Ch(ch2)
-                    a = HARMDIM.CBLB_47(k86(ch2 + working * HARMDIM.Yuko))
+                    DtCol = HARMDIM.Ch(ch2)
+                    a = HARMDIM.CBLB_47(k86(ch2 + Sample * HARMDIM.Yuko))
 
-                    HARMDIM.Dt(working, HARMDIM_CH) = a * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(Sample, DtCol) = a * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
 
                 Next ch2
-            Next working
+            Next Sample
             '全波形　筐体形式88HW
         ElseIf Tip = 20 Then
 
@@ -197,21 +197,21 @@ Partial Friend Class Form1
             FileGet(1, KBLB(0), 512 * hd - 1)
             FileGet(1, KBLB(1))
 
-            For working = 0 To LabASn.Text - 1
+            For Sample = 0 To LabASn.Text - 1
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
                     FileGet(1, KBLB)
                     ' Sign-extends the high byte: 255 becomes 127-128 = -1, so bytes 255,254
                     ' give -256+254 = -2.
                     a = (KBLB(0) And 127) - (KBLB(0) And 128) '0.1.x.x
 
-                    HARMDIM_CH = HARMDIM.Ch(ch2) '0.1.x.x
-                    HARMDIM.Dt(working, HARMDIM_CH) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    DtCol = HARMDIM.Ch(ch2) '0.1.x.x
+                    HARMDIM.Dt(Sample, DtCol) = (a * 256 + KBLB(1)) * (CShort(Check17(HARMDIM.Ch(ch2)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
                 Next ch2
 
                 If PalecN Then
                     ' With PalecN set, LogecN two-byte words per sample are read and
                     ' discarded.
-                    For HARMDIM_CH = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
+                    For DtCol = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
                         FileGet(1, KBLB)
                     Next
                 End If
@@ -220,15 +220,15 @@ Partial Friend Class Form1
                 If 0 < LogecN And LogecN < 3 Then LogecN = 1 '0.1.x.x
 
                 If LogecN Then
-                    For HARMDIM_CH = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
+                    For DtCol = HARMDIM.Yuko To HARMDIM.Yuko + LogecN - 1
                         FileGet(1, KBLB)
 
                         a = KBLB(0) \ 16
                         b1 = (KBLB(0) Mod 16)
-                        HARMDIM.Dt(working, HARMDIM_CH) = a
-                    Next HARMDIM_CH
+                        HARMDIM.Dt(Sample, DtCol) = a
+                    Next DtCol
                 End If
-            Next working
+            Next Sample
             '============== と思いたいけど★
         ElseIf Tip = 86 Then
             SbId = Space(8)
@@ -289,19 +289,19 @@ Partial Friend Class Form1
 
             ' Positions the file so the following per-sample reads begin exactly at SbdbId.
             FileGet(1, KBLB(0), SbdbId - 1)
-            For working = 0 To LabASn.Text - 1
+            For Sample = 0 To LabASn.Text - 1
                 ' Fills k86 with Yuko Shorts, one record per sample.
                 FileGet(1, k86)
                 For ch2 = 0 To HARMDIM.Yuko * (RmsFrg + 1) - 1
 
-                    HARMDIM_CH = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
+                    DtCol = HARMDIM.Ch(ch2 \ (RmsFrg + 1)) * (RmsFrg + 1) + ch2 Mod (RmsFrg + 1)
 
                     ' Same unsigned reading, e.g. -32768 becomes 32768; the column 1 / column
                     ' 0 ratio is added before the sum is divided by 16.
-                    HARMDIM.Dt(working, HARMDIM_CH) = (k86(ch2) - (k86(ch2) < 0) * 65536 + HARMDIM.Sok86kisu(ch2, 1) / HARMDIM.Sok86kisu(ch2, 0)) / 16 * (CShort(Check17(HARMDIM_CH \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
+                    HARMDIM.Dt(Sample, DtCol) = (k86(ch2) - (k86(ch2) < 0) * 65536 + HARMDIM.Sok86kisu(ch2, 1) / HARMDIM.Sok86kisu(ch2, 0)) / 16 * (CShort(Check17(DtCol \ (RmsFrg + 1)).CheckState = System.Windows.Forms.CheckState.Checked) * 2 + 1)
 
                 Next ch2
-            Next working
+            Next Sample
         End If
 
         '=================================================================================

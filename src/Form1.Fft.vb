@@ -9,11 +9,11 @@ Partial Friend Class Form1
 	Public Sub VIPQFFT処理()
 		
 		Dim j As Integer, k As Double
-		Dim Miki As Single
+		Dim TwoPi As Single
 		Dim D1, D2, D10 As Single
 		Dim P, Q As Single
 		Dim C As Short
-		Dim DSGN As Short
+		Dim Bit As Short
 		
 		Dim Mj, Mk As Integer
 		Dim Ml As Short
@@ -21,7 +21,7 @@ Partial Friend Class Form1
 		Dim Kk As Integer
 		Dim BnkNum As Integer
 		Dim Sign As Short
-		Dim DnUpN As Single
+		Dim QScale As Single
 
         ' Kk ends as the largest exponent with 2^Kk <= LabASn. For example, LabASn 5000 gives Kk
         ' 12 and BnkNum 4096. A value below 2 gives Kk 0.
@@ -50,9 +50,9 @@ Partial Friend Class Form1
 
 		' Option4(1) flips the sign of every Q value.
 		If Option4(1).Checked = True Then
-			DnUpN = -5 * Math.Sqrt(3) / 3 / 1000
+			QScale = -5 * Math.Sqrt(3) / 3 / 1000
 		Else
-			DnUpN = 5 * Math.Sqrt(3) / 3 / 1000
+			QScale = 5 * Math.Sqrt(3) / 3 / 1000
 		End If
 		
 		
@@ -91,7 +91,7 @@ Partial Friend Class Form1
                 ' PQVI slot 0 is voltage RMS (written only for group 0), 1 current, 2 P and 3 Q.
                 HARMDIM.PQVI(Ml, 2, Kk) = (HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0) * D10 + HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1) * D2) / CDbl(V_Div.Text) ^ 2 * CDbl(Text7(0).Text) * CDbl(Text7(1 + Ml).Text) / 0.2 / 1000.0# 'Ｐ
 				
-                HARMDIM.PQVI(Ml, 3, Kk) = (HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0) * D2 + HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1) * -D10 + (HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0) - HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1)) * D1) / CDbl(V_Div.Text) ^ 2 * CDbl(Text7(0).Text) * CDbl(Text7(1 + Ml).Text) * DnUpN  'Ｑ
+                HARMDIM.PQVI(Ml, 3, Kk) = (HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0) * D2 + HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1) * -D10 + (HARMDIM.Dt(Kk, 0) * HARMDIM.chl(0) - HARMDIM.Dt(Kk, 1) * HARMDIM.chl(1)) * D1) / CDbl(V_Div.Text) ^ 2 * CDbl(Text7(0).Text) * CDbl(Text7(1 + Ml).Text) * QScale  'Ｑ
                 HARMDIM.PQVI(Ml, 1, Kk) = Math.Sqrt((D10 ^ 2 + D2 ^ 2 + D1 ^ 2) / 3) / CDbl(V_Div.Text) * CDbl(Text7(1 + Ml).Text) / 0.2 'Ｉ
             Next
         Next Kk
@@ -105,7 +105,7 @@ Partial Friend Class Form1
         ' Each group then uses 2+Ml*4 for the summed current, followed by its I, P and Q spectra.
         ReDim HARMDIM.OutDT2(4 * (Mj + 2), BnkNum / 2)
 
-        Miki = 6.283185F
+        TwoPi = 2 * Pi
 
         ' Bit-reversal table. For example, with BnkNum 8, Kk 1 (001) gives 4 (100) and Kk 3 (011)
         ' gives 6 (110). Entries are added with +=, so Br must be freshly ReDim'd (zeroed) before
@@ -113,15 +113,15 @@ Partial Friend Class Form1
         For Kk = 0 To BnkNum - 1
             Mk = BnkNum \ 2
             j = Kk
-            For DSGN = 1 To GyouSu
+            For Bit = 1 To GyouSu
                 HARMDIM.Br(Kk) = HARMDIM.Br(Kk) + (j Mod 2) * Mk
                 j = j \ 2
                 Mk = Mk \ 2
-            Next DSGN
+            Next Bit
         Next Kk
 
         For Kk = 0 To BnkNum / 2
-            k = -Miki / BnkNum * Kk
+            k = -TwoPi / BnkNum * Kk
             HARMDIM.Wr(Kk) = Math.Cos(k)
             HARMDIM.Wi(Kk) = Math.Sin(k)
         Next Kk
@@ -249,9 +249,9 @@ Partial Friend Class Form1
 		
 		Dim i As Short
 		Dim j As Integer, k As Double
-		Dim Miki As Single
+		Dim TwoPi As Single
 		Dim P, Q  As Single
-		Dim DSGN As Short
+		Dim Bit As Short
 
 
         ' Per-channel gains come from 16 boxes, so the output loop below reads Vgain only up to
@@ -295,21 +295,21 @@ Partial Friend Class Form1
         ' Column Ml*2 holds each channel's amplitude and Ml*2+1 its phase.
         ReDim HARMDIM.OutDT2(HARMDIM.ChN * 2 + 1, BnkNum / 2)
 		
-		Miki = 6.283185F
+		TwoPi = 2 * Pi
 		
 		
         For Kk = 0 To BnkNum - 1
             Mk = BnkNum \ 2
             j = Kk
-            For DSGN = 1 To GyouSu
+            For Bit = 1 To GyouSu
                 HARMDIM.Br(Kk) = HARMDIM.Br(Kk) + (j Mod 2) * Mk
                 j = j \ 2
                 Mk = Mk \ 2
-            Next DSGN
+            Next Bit
         Next Kk
 		
         For Kk = 0 To BnkNum / 2
-            k = -Miki / BnkNum * Kk
+            k = -TwoPi / BnkNum * Kk
             HARMDIM.Wr(Kk) = Math.Cos(k)
             HARMDIM.Wi(Kk) = Math.Sin(k)
         Next Kk

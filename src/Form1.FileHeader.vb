@@ -31,7 +31,7 @@ Partial Friend Class Form1
     Sub File_Change(ByVal FileNem As String)
         Dim i As Short, k As Short
         Dim PH As Short
-        Dim PalCh As String
+        Dim ModelName As String
         Dim m As Short
         Dim n As Short
         Dim Piece As Short
@@ -151,9 +151,9 @@ Partial Friend Class Form1
 
             hd = Val(HedDT(1))
 
-            PalCh = HedDT(2)
-            Label15(4).Text = PalCh
-            If (PalCh = "8807" Or PalCh = "8835" Or PalCh = "8841" Or PalCh = "MR8880" Or PalCh = "8847" Or Mid(PalCh, 1, 3) = "886") And stt = "HW" Then
+            ModelName = HedDT(2)
+            Label15(4).Text = ModelName
+            If (ModelName = "8807" Or ModelName = "8835" Or ModelName = "8841" Or ModelName = "MR8880" Or ModelName = "8847" Or Mid(ModelName, 1, 3) = "886") And stt = "HW" Then
                 If Mid(HedDT(4), 1, 3) = "RMS" Then
                     ' For RMS files, a choice of Option1(2) moves to Option1(3); for other files
                     ' it moves to Option1(1).
@@ -163,11 +163,11 @@ Partial Friend Class Form1
                     If Option1(2).Checked Then Option1(1).Checked = True
                     RmsFrg = 0
                 End If
-                If PalCh = "MR8880" Then
+                If ModelName = "MR8880" Then
                     Tip = 80
-                ElseIf Mid(PalCh, 1, 3) = "886" Then
+                ElseIf Mid(ModelName, 1, 3) = "886" Then
                     Tip = 86
-                ElseIf PalCh = "8847" Then
+                ElseIf ModelName = "8847" Then
                     Tip = 47
                 Else
                     Tip = 41
@@ -249,7 +249,7 @@ Partial Friend Class Form1
                         Label14(Ch(k)).Enabled = x(k)
                     Next
                 End If
-            ElseIf PalCh = "8420" And stt = "HW" Then '8420だったら
+            ElseIf ModelName = "8420" And stt = "HW" Then '8420だったら
                 Label9.Text = "ｻﾝﾌﾟﾘﾝｸﾞ間隔"
                 Option1(4).Checked = True
                 RmsFrg = 0

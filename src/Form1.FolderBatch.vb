@@ -15,18 +15,18 @@ Partial Friend Class Form1
     ''' only append rows.
     ''' </summary>
     Private Sub Command3_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command3.Click
-        Dim chh(2) As String
+        Dim StatSuffix(2) As String
         Dim i As Short
         Dim n_c, j As Short
-        Dim trg As Short
-        Dim Ksu As Integer
-        Dim i3 As Short
+        Dim FileIndex As Short
+        Dim FileLength As Integer
+        Dim HourSlot As Short
         Dim k As Short
         Dim VK As Short
 
-        chh(0) = "(Ave)"
-        chh(1) = "(Max)"
-        chh(2) = "(min)"
+        StatSuffix(0) = "(Ave)"
+        StatSuffix(1) = "(Max)"
+        StatSuffix(2) = "(min)"
 
         ' Reset before every file; the loop below does the same before each conversion.
         HARMDIM.chk = 0
@@ -37,13 +37,13 @@ Partial Friend Class Form1
 
         Call File_Change(FileName(0))
 
-        ' Ksu is the length of the file named in Label1 after File_Change. Zero-length files
-        ' at the front are passed over, so the first file with data opens the output.
-        Ksu = FileLen(Label1.Text)
-        Do While Ksu = 0 And trg < FileN_Max
-            trg = trg + 1
-            Call File_Change(FileName(trg))
-            Ksu = FileLen(Label1.Text)
+        ' FileLength is the length of the file named in Label1 after File_Change. Zero-length
+        ' files at the front are passed over, so the first file with data opens the output.
+        FileLength = FileLen(Label1.Text)
+        Do While FileLength = 0 And FileIndex < FileN_Max
+            FileIndex = FileIndex + 1
+            Call File_Change(FileName(FileIndex))
+            FileLength = FileLen(Label1.Text)
         Loop
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -52,7 +52,7 @@ Partial Friend Class Form1
         ' Lets the wait cursor and status label repaint before the long conversion starts.
         Application.DoEvents()
 
-        If Ksu > 0 Then
+        If FileLength > 0 Then
             If Option2(0).Checked = True Then
                 ' The row values printed below are read only after Command1_Click has run for the
                 ' current file.
@@ -75,13 +75,13 @@ Partial Friend Class Form1
                 If Check6.CheckState = 1 Then
                     For i = 0 To 2
                         If Option3(0).Checked = True Then
-                            Print(3, ",Vuv" & chh(i) & ",Vvw" & chh(i) & ",Vuw" & chh(i))
+                            Print(3, ",Vuv" & StatSuffix(i) & ",Vvw" & StatSuffix(i) & ",Vuw" & StatSuffix(i))
                         Else
-                            Print(3, ",Vu" & chh(i) & ",Vv" & chh(i) & ",Vw" & chh(i))
+                            Print(3, ",Vu" & StatSuffix(i) & ",Vv" & StatSuffix(i) & ",Vw" & StatSuffix(i))
                         End If
 
                         For j = 1 To Yuko \ 2 - 1
-                            Print(3, ",Iu" & j & chh(i) & ",Iv" & j & chh(i) & ",Iw" & j & chh(i) & "," & "Pu" & j & chh(i) & ",Pv" & j & chh(i) & ",Pw" & j & chh(i) & "," & "Qu" & j & chh(i) & ",Qv" & j & chh(i) & ",Qw" & j & chh(i))
+                            Print(3, ",Iu" & j & StatSuffix(i) & ",Iv" & j & StatSuffix(i) & ",Iw" & j & StatSuffix(i) & "," & "Pu" & j & StatSuffix(i) & ",Pv" & j & StatSuffix(i) & ",Pw" & j & StatSuffix(i) & "," & "Qu" & j & StatSuffix(i) & ",Qv" & j & StatSuffix(i) & ",Qw" & j & StatSuffix(i))
                         Next
                     Next
                 End If
@@ -122,8 +122,8 @@ Partial Friend Class Form1
                     Next
                 Next
 
-                ' All averages come first, then Max, then min, mirroring the header loop where chh
-                ' is outermost.
+                ' All averages come first, then Max, then min, mirroring the header loop where
+                ' StatSuffix is outermost.
                 If Check6.CheckState = 1 Then
                     For j = 0 To 2
                         Print(3, "," & V3AMm(j, 0) / AveCunt)
@@ -227,12 +227,12 @@ Partial Friend Class Form1
         ' Rows for the remaining files are appended to file number 3, which handling the first
         ' file with data opened.
         If FileN_Max > 0 Then
-            For trg = trg + 1 To FileN_Max
+            For FileIndex = FileIndex + 1 To FileN_Max
                 System.Windows.Forms.Application.DoEvents()
-                Call File_Change(FileName(trg))
-                Ksu = FileLen(Label1.Text)
+                Call File_Change(FileName(FileIndex))
+                FileLength = FileLen(Label1.Text)
 
-                If Ksu > 0 Then
+                If FileLength > 0 Then
                     HARMDIM.chk = 0
 
                     ' A file is skipped only when Command1 is disabled and Check10 is unchecked.
@@ -337,25 +337,25 @@ Partial Friend Class Form1
             Next i
             ' The final column "n" holds TokeiCunt, the number of entries per hour.
             PrintLine(3, ",n")
-            For i3 = 0 To 366 * 24
+            For HourSlot = 0 To 366 * 24
                 ' Hours with no entries produce no row, which also avoids dividing by zero below.
-                If TokeiCunt(i3) > 0 Then
-                    ' The hour index becomes a timestamp from 1 January of the year in Text6; i3 =
-                    ' 30 gives 2 January 06:00.
-                    Print(3, System.DateTime.FromOADate(DateSerial(Text6.Text, 1, 1).ToOADate + (i3 / 24)))
+                If TokeiCunt(HourSlot) > 0 Then
+                    ' The hour index becomes a timestamp from 1 January of the year in Text6;
+                    ' HourSlot = 30 gives 2 January 06:00.
+                    Print(3, System.DateTime.FromOADate(DateSerial(Text6.Text, 1, 1).ToOADate + (HourSlot / 24)))
 
                     For i = 0 To 15
                         If Label14(Ch(i)).Enabled = True Then
                             k = 0
                             ' The Ave column divides the hourly total by its count; Max and min
                             ' are printed as they are.
-                            Print(3, "," & OutDT(i3, i * 2 + 0, k) / TokeiCunt(i3) & "," & OutDT(i3, i * 2 + 1, k) / TokeiCunt(i3))
+                            Print(3, "," & OutDT(HourSlot, i * 2 + 0, k) / TokeiCunt(HourSlot) & "," & OutDT(HourSlot, i * 2 + 1, k) / TokeiCunt(HourSlot))
                             For k = 1 To 2
-                                Print(3, "," & OutDT(i3, i * 2 + 0, k) & "," & OutDT(i3, i * 2 + 1, k))
+                                Print(3, "," & OutDT(HourSlot, i * 2 + 0, k) & "," & OutDT(HourSlot, i * 2 + 1, k))
                             Next k
                         End If
                     Next i
-                    PrintLine(3, "," & TokeiCunt(i3))
+                    PrintLine(3, "," & TokeiCunt(HourSlot))
                 End If
             Next
             FileClose(3)
@@ -374,20 +374,20 @@ Partial Friend Class Form1
                 End If
             Next i
             PrintLine(3, ",n")
-            For i3 = 0 To 366 * 24
-                If TokeiCunt(i3) > 0 Then
-                    Print(3, System.DateTime.FromOADate(DateSerial(Text6.Text, 1, 1).ToOADate + (i3 / 24)))
+            For HourSlot = 0 To 366 * 24
+                If TokeiCunt(HourSlot) > 0 Then
+                    Print(3, System.DateTime.FromOADate(DateSerial(Text6.Text, 1, 1).ToOADate + (HourSlot / 24)))
 
                     For i = 0 To 15
                         If Label14(Ch(i)).Enabled = True Then
                             k = 0
-                            Print(3, "," & OutDT(i3, i, k) / TokeiCunt(i3))
+                            Print(3, "," & OutDT(HourSlot, i, k) / TokeiCunt(HourSlot))
                             For k = 1 To 2
-                                Print(3, "," & OutDT(i3, i, k))
+                                Print(3, "," & OutDT(HourSlot, i, k))
                             Next k
                         End If
                     Next i
-                    PrintLine(3, "," & TokeiCunt(i3))
+                    PrintLine(3, "," & TokeiCunt(HourSlot))
                 End If
             Next
             FileClose(3)

@@ -5,7 +5,7 @@ Partial Friend Class Form1
 	Inherits System.Windows.Forms.Form
 	
 	Public Sub ch移動FFT()
-		Dim Bibun As Single
+		Dim TwoPi As Single
 		Dim Pt, Pt_Max As Integer
 		Dim Ai, Ar As Short
 		Dim re, im As Single
@@ -94,7 +94,7 @@ Partial Friend Class Form1
         End If
 
 
-        Bibun = 2 * Math.PI
+        TwoPi = 2 * Math.PI
         For Pt = 0 To FFT_Max - 1
             Pt_Max = FFT_Max \ 2
             DataD = Pt
@@ -108,7 +108,7 @@ Partial Friend Class Form1
             Next fn
         Next Pt
         For Pt = 0 To FFT_Max / 2
-            FFT_v = -Bibun / FFT_Max * Pt
+            FFT_v = -TwoPi / FFT_Max * Pt
             HARMDIM.Wr(Pt) = Math.Cos(FFT_v)
             HARMDIM.Wi(Pt) = Math.Sin(FFT_v)
         Next Pt

@@ -14,7 +14,7 @@ Partial Friend Class Form1
         ReDim Cs(1, Lab1OutN.Text)
         Dim VC3 As Integer
         Dim VcN3 As Integer
-        Dim HTmp2(2, HARMDIM.Yuko \ 2 - 2) As Single
+        Dim TmpSin2(2, HARMDIM.Yuko \ 2 - 2) As Single
         Dim TmpCos2(2, HARMDIM.Yuko \ 2 - 2) As Single
         Dim TmpSin(2), TmpCos(2) As Single
         Dim SumH(2), SumMm(2) As Single
@@ -22,7 +22,7 @@ Partial Friend Class Form1
         Dim HrmI(2, HARMDIM.Yuko \ 2 - 2) As Single
         Dim HrmP(HARMDIM.Yuko \ 2 - 2, 2) As Single
         Dim HrmQ(HARMDIM.Yuko \ 2 - 2, 2)
-        Dim tmpV, tmpI, tmpX, tmpY, tmp45Pi, tmpZ As Single
+        Dim tmpV, tmpI, tmpX, tmpY, QScale, tmpZ As Single
         Dim SVcSin(2), SVcCos(2) As Single
         Dim SVt(,), SVt2(,), ZrCrs(,) As Single
         Dim SwtUm() As Single
@@ -40,12 +40,12 @@ Partial Friend Class Form1
 
         If HARMDIM.Yuko = 1 Then aveNum = 1 Else aveNum = 3
 
-        ' Every reactive value is multiplied by tmp45Pi, so Option4(1) flips the sign of all
+        ' Every reactive value is multiplied by QScale, so Option4(1) flips the sign of all
         ' reactive results.
         If (Option4(1).Checked = True) Then
-            tmp45Pi = -5 * Math.Sqrt(3) / 3 / 1000
+            QScale = -5 * Math.Sqrt(3) / 3 / 1000
         Else
-            tmp45Pi = 5 * Math.Sqrt(3) / 3 / 1000
+            QScale = 5 * Math.Sqrt(3) / 3 / 1000
         End If
 
         ' FDt holds one transient frequency per block, indexed by VC3.
@@ -143,12 +143,12 @@ Partial Friend Class Form1
                     HrmQ(j, 1) = HrmQ(j, 1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum
                     If Check12(0).CheckState = 1 And Val(Text8(0).Text) - 1 = j Then
                         Sumtmp = Sumtmp + (Dt(VcN3, 0) * chl(0) * dt1 + Dt(VcN3, 1) * chl(1) * dt0) * Val(Text9(0).Text) / Sumtmp * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000 _
-                                             + (Dt(VcN3, 0) * chl(0) * dt0 + Dt(VcN3, 1) * chl(1) * (-dt1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum) * Val(Text9(1).Text) / Sumtmp * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * tmp45Pi
+                                             + (Dt(VcN3, 0) * chl(0) * dt0 + Dt(VcN3, 1) * chl(1) * (-dt1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum) * Val(Text9(1).Text) / Sumtmp * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
                         Sum1 = Sum1 + Sumtmp ^ 2
                     End If
                     If Check12(1).CheckState = 1 And Val(Text8(1).Text) - 1 = j Then
                         Sum2 = Sum2 + (Dt(VcN3, 0) * chl(0) * dt1 + Dt(VcN3, 1) * chl(1) * dt0) * -Val(Text9(3).Text) / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000 _
-                        - (Dt(VcN3, 0) * chl(0) * dt0 + Dt(VcN3, 1) * chl(1) * (-dt1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum) / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * tmp45Pi
+                        - (Dt(VcN3, 0) * chl(0) * dt0 + Dt(VcN3, 1) * chl(1) * (-dt1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum) / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
                     End If
                     If Check1.CheckState = 1 Then
                         SVt(0, j) = SVt(0, j) + dt1 * Sn(0, VcN)
@@ -159,11 +159,11 @@ Partial Friend Class Form1
                         SVt2(2, j) = SVt2(2, j) + dtSum * Cs(0, VcN)
                     End If
                     If Check3.CheckState = 1 Then
-                        HTmp2(0, j) = HTmp2(0, j) + dt1 * Sn(1, VcN)
+                        TmpSin2(0, j) = TmpSin2(0, j) + dt1 * Sn(1, VcN)
                         TmpCos2(0, j) = TmpCos2(0, j) + dt1 * Cs(1, VcN)
-                        HTmp2(1, j) = HTmp2(1, j) + dt0 * Sn(1, VcN)
+                        TmpSin2(1, j) = TmpSin2(1, j) + dt0 * Sn(1, VcN)
                         TmpCos2(1, j) = TmpCos2(1, j) + dt0 * Cs(1, VcN)
-                        HTmp2(2, j) = HTmp2(2, j) + dtSum * Sn(1, VcN)
+                        TmpSin2(2, j) = TmpSin2(2, j) + dtSum * Sn(1, VcN)
                         TmpCos2(2, j) = TmpCos2(2, j) + dtSum * Cs(1, VcN)
                     End If
                 Next j
@@ -269,7 +269,7 @@ Partial Friend Class Form1
 
             For j = 0 To HARMDIM.Yuko \ 2 - 2
                 LenSmooth = ((HrmP(j, 0) + HrmP(j, 1) + HrmP(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000)
-                tmpXX = ((HrmQ(j, 0) + HrmQ(j, 1) + HrmQ(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * tmp45Pi)
+                tmpXX = ((HrmQ(j, 0) + HrmQ(j, 1) + HrmQ(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale)
                 If Check10.Checked = False Then
                     Print(2, "," & LenSmooth)
                     Print(2, "," & tmpXX)
@@ -316,12 +316,12 @@ Partial Friend Class Form1
                 End If
 
                 For j = 0 To HARMDIM.Yuko \ 2 - 2
-                    tmpZ = (Math.Sqrt((HTmp2(0, j) / Lab1OutN.Text) ^ 2 + (TmpCos2(0, j) / Lab1OutN.Text) ^ 2) + Math.Sqrt((HTmp2(1, j) / Lab1OutN.Text) ^ 2 + (TmpCos2(1, j) / Lab1OutN.Text) ^ 2) + Math.Sqrt((HTmp2(2, j) / Lab1OutN.Text) ^ 2 + (TmpCos2(2, j) / Lab1OutN.Text) ^ 2)) * Math.Sqrt(2) / 3
+                    tmpZ = (Math.Sqrt((TmpSin2(0, j) / Lab1OutN.Text) ^ 2 + (TmpCos2(0, j) / Lab1OutN.Text) ^ 2) + Math.Sqrt((TmpSin2(1, j) / Lab1OutN.Text) ^ 2 + (TmpCos2(1, j) / Lab1OutN.Text) ^ 2) + Math.Sqrt((TmpSin2(2, j) / Lab1OutN.Text) ^ 2 + (TmpCos2(2, j) / Lab1OutN.Text) ^ 2)) * Math.Sqrt(2) / 3
                     If Check10.Checked = False Then Print(2, "," & tmpZ / V_Div.Text * Text7(1 + j).Text / 0.2)
                 Next j
                 For j = 0 To HARMDIM.Yuko \ 2 - 2
-                    tmpY = TmpSin(0) * HTmp2(0, j) + TmpCos(0) * TmpCos2(0, j) + TmpSin(1) * HTmp2(1, j) + TmpCos(1) * TmpCos2(1, j)
-                    tmpX = TmpSin(0) * TmpCos2(0, j) - TmpCos(0) * HTmp2(0, j) + TmpSin(1) * TmpCos2(1, j) - TmpCos(1) * HTmp2(1, j)
+                    tmpY = TmpSin(0) * TmpSin2(0, j) + TmpCos(0) * TmpCos2(0, j) + TmpSin(1) * TmpSin2(1, j) + TmpCos(1) * TmpCos2(1, j)
+                    tmpX = TmpSin(0) * TmpCos2(0, j) - TmpCos(0) * TmpSin2(0, j) + TmpSin(1) * TmpCos2(1, j) - TmpCos(1) * TmpSin2(1, j)
                     ' Atan only returns -90° to 90°. A True comparison is -1 in VB, so π is added
                     ' to the angle when tmpY is negative. Adding 540 and taking Mod 360 before
                     ' subtracting 180 wraps the result into -180..180; for example 30° gives
@@ -331,9 +331,9 @@ Partial Friend Class Form1
                     If Check10.Checked = False Then Print(2, "," & CosC)
                     ' The fifth-harmonic current sums must be cleared only after both the
                     ' magnitude loop and the angle loop have read them.
-                    HTmp2(0, j) = 0
-                    HTmp2(1, j) = 0
-                    HTmp2(2, j) = 0
+                    TmpSin2(0, j) = 0
+                    TmpSin2(1, j) = 0
+                    TmpSin2(2, j) = 0
                     TmpCos2(0, j) = 0
                     TmpCos2(1, j) = 0
                     TmpCos2(2, j) = 0
@@ -366,7 +366,7 @@ Partial Friend Class Form1
                             Print(2, "," & HrmP(j, VcN) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000)
                         Next VcN
                         For VcN = 0 To 2
-                            Print(2, "," & HrmQ(j, VcN) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * tmp45Pi)
+                            Print(2, "," & HrmQ(j, VcN) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale)
                         Next VcN
                     Next j
                 End If
@@ -405,7 +405,7 @@ Partial Friend Class Form1
                                 If P3AMm(PhNum, j, 1) < LenSmooth Then P3AMm(PhNum, j, 1) = LenSmooth
                                 If P3AMm(PhNum, j, 2) > LenSmooth Then P3AMm(PhNum, j, 2) = LenSmooth
                             End If
-                            tmpXX = HrmQ(j, PhNum) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * tmp45Pi
+                            tmpXX = HrmQ(j, PhNum) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
                             If VC3 = 0 Then
                                 For VcN = 0 To 2
                                     Q3AMm(PhNum, j, VcN) = tmpXX

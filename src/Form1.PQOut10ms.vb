@@ -23,14 +23,14 @@ Partial Friend Class Form1
 		Dim DciWI(HARMDIM.Yuko \ 2 - 2, 2) As Single
 		Dim ss As Short
 		Dim yy As Short
-		Dim VbK As Single
+		Dim QScale As Single
 		
-		' This option only flips the sign of VbK, about 0.002887. It reaches DataPrs as Qts and
+		' This option only flips the sign of QScale, about 0.002887. It reaches DataPrs as Qts and
 		' scales the reactive terms of both trend values.
 		If Option4(1).Checked Then
-			VbK = -5 * System.Math.Sqrt(3) / 3 / 1000
+			QScale = -5 * System.Math.Sqrt(3) / 3 / 1000
 		Else
-			VbK = 5 * System.Math.Sqrt(3) / 3 / 1000
+			QScale = 5 * System.Math.Sqrt(3) / 3 / 1000
 		End If
 		
 		Dim Cp As Short
@@ -74,8 +74,8 @@ Partial Friend Class Form1
 			Cn = ss
 			' Arguments bind by position, so DciV receives the squared sums of the first current
 			' (Iu), DciWs those of the second (Iw) and DciWr those of their sum (Iv). Pmax
-			' receives Qtv, and VbK is passed as Qts.
-			DataPrs(Cn, DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, VbK)
+			' receives Qtv, and QScale is passed as Qts.
+			DataPrs(Cn, DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, QScale)
 		Next ss
 		' Slot 0 holds the first full window, summed over samples 0 to Lab1OutN - 1 starting from
 		' zeroed locals.
@@ -102,8 +102,8 @@ Partial Friend Class Form1
 		For NN = 0 To CDbl(LabASn.Text) - CDbl(Lab1OutN.Text) - Cp - 1 '1番に計算されてるから引く ###################
 			' Adding sample NN plus Lab1OutN before removing sample NN keeps each running sum over
 			' exactly Lab1OutN consecutive samples at the end of every pass.
-			DataPrs(NN + CDbl(Lab1OutN.Text), DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, VbK)
-			DataMainas(NN, DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, VbK)
+			DataPrs(NN + CDbl(Lab1OutN.Text), DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, QScale)
+			DataMainas(NN, DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, QScale)
 			' Each buffer slot is overwritten in turn; with Cp of 20 the 21st window lands in slot
 			' 0 again.
 			AA = ((AA + 1) Mod Cp)
@@ -127,7 +127,7 @@ Partial Friend Class Form1
 			' Output fires every Lab1OutN passes, and the first argument counts those windows from
 			' NN = Cp + 1. AveCunt counts the calls.
 			If ((NN - Cp) - 1) Mod CDbl(Lab1OutN.Text) = 0 Then
-				FileOut(((NN - Cp) - 1) \ CDbl(Lab1OutN.Text), Cp, DciBS, DciBW, DciBV, DciBAS, PBK, IBK, QBK, PBK_tyou, QBK_tyou, Bps, VbK)
+				FileOut(((NN - Cp) - 1) \ CDbl(Lab1OutN.Text), Cp, DciBS, DciBW, DciBV, DciBAS, PBK, IBK, QBK, PBK_tyou, QBK_tyou, Bps, QScale)
 				AveCunt = AveCunt + 1
 			End If
 		Next NN

@@ -80,21 +80,21 @@ Partial Friend Class Form1
         ' Shown first so the modal message box below opens over a visible form.
         Me.Visible = True
 		
-		Dim MR As String
-		MR = "このソフトは、HIOKIﾒﾓﾘｰﾊｲｺｰﾀﾞ8808,8835,8840,8841-2,8421,8860-1,MR8847,MR8880で" _
+		Dim Msg As String
+		Msg = "このソフトは、HIOKIﾒﾓﾘｰﾊｲｺｰﾀﾞ8808,8835,8840,8841-2,8421,8860-1,MR8847,MR8880で" _
 		     & "測定し、CF等にセーブした波形データファイル(バイナリ形式)から、Excelで処理可能なCSV形式に変換" _
 		     & "したり、指定間隔毎の電圧、電流、有効・無効電力を求め、ＣＳＶ形式のファイルに変換するソフトです。"
 		
-		MR = MR & Constants.vbCr & "有効無効電力測定では、測定器の時間軸は50～200ms/DIVに設定してください。"
-		MR = MR & Constants.vbCr & "8808は1DIVで80回、その他は1DIVで100回サンブリングを行います。このため50Hzの電源では50ms/DIVで1ｻｲｸﾙ32or40回、200ms/DIVで8or10回サンプリングされます。"
-        MR = MR & Constants.vbCr & "このソフトでは60Hzの地域で使用できるようにするため、電圧・電流は三相の実効値、有効・無効電力は三相合算値としています。このため単相回路の測定はできません。"
-		MR = MR & Constants.vbCr & "電圧・電流の入力はch1とch2に線間電圧がＶ接続になるよう入力し(｢－｣端が共通)、電流は７回路まで測定でき、"
-		MR = MR & "電圧測定チャンネル(ch1とch2)の｢＋｣側測定相にch3とch4、ch5とch6、ch7とch8、ch9とch10にそれぞれ二電力計法となるよう接続します。"
-		MR = MR & Constants.vbCr & "基本波分や第５調波の計算機能は50Hzの限定機能となります。"
-		MR = MR & Constants.vbCr & Constants.vbCr & "このソフトは、架空工業㈱総合研究所NW技術G山田が作りました。"
-		MR = MR & Constants.vbCr & Constants.vbCr & "取説は、http://manual.example/Harm/"
+		Msg = Msg & Constants.vbCr & "有効無効電力測定では、測定器の時間軸は50～200ms/DIVに設定してください。"
+		Msg = Msg & Constants.vbCr & "8808は1DIVで80回、その他は1DIVで100回サンブリングを行います。このため50Hzの電源では50ms/DIVで1ｻｲｸﾙ32or40回、200ms/DIVで8or10回サンプリングされます。"
+        Msg = Msg & Constants.vbCr & "このソフトでは60Hzの地域で使用できるようにするため、電圧・電流は三相の実効値、有効・無効電力は三相合算値としています。このため単相回路の測定はできません。"
+		Msg = Msg & Constants.vbCr & "電圧・電流の入力はch1とch2に線間電圧がＶ接続になるよう入力し(｢－｣端が共通)、電流は７回路まで測定でき、"
+		Msg = Msg & "電圧測定チャンネル(ch1とch2)の｢＋｣側測定相にch3とch4、ch5とch6、ch7とch8、ch9とch10にそれぞれ二電力計法となるよう接続します。"
+		Msg = Msg & Constants.vbCr & "基本波分や第５調波の計算機能は50Hzの限定機能となります。"
+		Msg = Msg & Constants.vbCr & Constants.vbCr & "このソフトは、架空工業㈱総合研究所NW技術G山田が作りました。"
+		Msg = Msg & Constants.vbCr & Constants.vbCr & "取説は、http://manual.example/Harm/"
 		
-		MsgBox(MR, MsgBoxStyle.OkOnly, "ソフトウェアについて")
+		MsgBox(Msg, MsgBoxStyle.OkOnly, "ソフトウェアについて")
 		
 		'110221
 		CSVStep = 1 '配列の時間間隔
