@@ -13,14 +13,14 @@ Partial Friend Class Form1
 		Dim Cn As Integer
 		
 		Dim VMonita As Single
-		Dim Pmax As Single
-		Dim Vbw As Single
+		Dim Qtv As Single
+		Dim Vuw As Single
 		
-		Dim DciV(HARMDIM.Yuko \ 2 - 2) As Single
-		Dim DciWr(HARMDIM.Yuko \ 2 - 2) As Single
-		Dim DciWs(HARMDIM.Yuko \ 2 - 2) As Single
-		Dim DciVI(HARMDIM.Yuko \ 2 - 2, 2) As Single
-		Dim DciWI(HARMDIM.Yuko \ 2 - 2, 2) As Single
+		Dim Iu(HARMDIM.Yuko \ 2 - 2) As Single
+		Dim Iv(HARMDIM.Yuko \ 2 - 2) As Single
+		Dim Iw(HARMDIM.Yuko \ 2 - 2) As Single
+		Dim PW(HARMDIM.Yuko \ 2 - 2, 2) As Single
+		Dim Q(HARMDIM.Yuko \ 2 - 2, 2) As Single
 		Dim ss As Short
 		Dim yy As Short
 		Dim QScale As Single
@@ -39,61 +39,61 @@ Partial Friend Class Form1
 		' Cp = 10 / 50 * 100 / 1000 * 1000 = 20.
 		Cp = 10 / VB.Val(Mid(Label15(2).Text, 1, 3)) * CDbl(T_Div.Text) / 1000 * HARMDIM.ms
 		
-		Dim DciT As Single
-		Dim DciBA As Single
-		Dim DciBS() As Single
-		Dim DciBW() As Single
-		Dim DciBV() As Single
+		Dim Vuv As Single
+		Dim Vvw As Single
+		Dim MVuv() As Single
+		Dim MVvw() As Single
+		Dim MVuw() As Single
 		
-		ReDim DciBS(Cp - 1)
-		ReDim DciBW(Cp - 1)
-		ReDim DciBV(Cp - 1)
+		ReDim MVuv(Cp - 1)
+		ReDim MVvw(Cp - 1)
+		ReDim MVuw(Cp - 1)
 		
-		Dim DciBAS() As Single
+		Dim MVMonita() As Single
 		
-		Dim PBK(,) As Single ' // 2次元生成
-		Dim QBK(,) As Single ' // 2次元生成
-		Dim IBK(,) As Single ' // 2次元生成
+		Dim MIu(,) As Single ' // 2次元生成
+		Dim MIv(,) As Single ' // 2次元生成
+		Dim MIw(,) As Single ' // 2次元生成
 		
-		Dim PBK_tyou(,,) As Single
-		Dim QBK_tyou(,,) As Single
+		Dim MPW(,,) As Single
+		Dim MQ(,,) As Single
 		
-		Dim Bps() As Single
+		Dim MQtv() As Single
 		
-		ReDim PBK(Cp - 1, HARMDIM.Yuko \ 2 - 2)
-		ReDim QBK(Cp - 1, HARMDIM.Yuko \ 2 - 2)
-		ReDim IBK(Cp - 1, HARMDIM.Yuko \ 2 - 2)
-		ReDim PBK_tyou(Cp - 1, HARMDIM.Yuko \ 2 - 2, 2) ' 3次元配列の宣言
-		ReDim QBK_tyou(Cp - 1, HARMDIM.Yuko \ 2 - 2, 2) ' 3次元配列の宣言
+		ReDim MIu(Cp - 1, HARMDIM.Yuko \ 2 - 2)
+		ReDim MIv(Cp - 1, HARMDIM.Yuko \ 2 - 2)
+		ReDim MIw(Cp - 1, HARMDIM.Yuko \ 2 - 2)
+		ReDim MPW(Cp - 1, HARMDIM.Yuko \ 2 - 2, 2) ' 3次元配列の宣言
+		ReDim MQ(Cp - 1, HARMDIM.Yuko \ 2 - 2, 2) ' 3次元配列の宣言
 		
-		ReDim DciBAS(Cp - 1)
-		ReDim Bps(Cp - 1)
+		ReDim MVMonita(Cp - 1)
+		ReDim MQtv(Cp - 1)
 		
 		
 		For ss = 0 To CDbl(Lab1OutN.Text) - 1
 			Cn = ss
-			' Arguments bind by position, so DciV receives the squared sums of the first current
-			' (Iu), DciWs those of the second (Iw) and DciWr those of their sum (Iv). Pmax
-			' receives Qtv, and QScale is passed as Qts.
-			DataPrs(Cn, DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, QScale)
+			' Each sum goes to the DataPrs parameter of the same name: Iu holds the squared sums of
+			' the first current, Iw those of the second and Iv those of their sum. QScale is passed
+			' as Qts.
+			DataPrs(Cn, Vuv, Vvw, Vuw, VMonita, Iu, Iw, Iv, PW, Q, Qtv, QScale)
 		Next ss
 		' Slot 0 holds the first full window, summed over samples 0 to Lab1OutN - 1 starting from
 		' zeroed locals.
 		AA = 0
-		DciBS(AA) = DciT
-		DciBW(AA) = DciBA
-		DciBV(AA) = Vbw
-		DciBAS(AA) = VMonita
-		Bps(AA) = Pmax
+		MVuv(AA) = Vuv
+		MVvw(AA) = Vvw
+		MVuw(AA) = Vuw
+		MVMonita(AA) = VMonita
+		MQtv(AA) = Qtv
 		For yy = 0 To HARMDIM.Yuko \ 2 - 2
 			
-			PBK(AA, yy) = DciV(yy)
-			QBK(AA, yy) = DciWr(yy)
-			IBK(AA, yy) = DciWs(yy)
+			MIu(AA, yy) = Iu(yy)
+			MIv(AA, yy) = Iv(yy)
+			MIw(AA, yy) = Iw(yy)
 			
 			For ss = 0 To 2
-				PBK_tyou(AA, yy, ss) = DciVI(yy, ss)
-				QBK_tyou(AA, yy, ss) = DciWI(yy, ss)
+				MPW(AA, yy, ss) = PW(yy, ss)
+				MQ(AA, yy, ss) = Q(yy, ss)
 			Next ss
 		Next yy
 		
@@ -102,32 +102,32 @@ Partial Friend Class Form1
 		For NN = 0 To CDbl(LabASn.Text) - CDbl(Lab1OutN.Text) - Cp - 1 '1番に計算されてるから引く ###################
 			' Adding sample NN plus Lab1OutN before removing sample NN keeps each running sum over
 			' exactly Lab1OutN consecutive samples at the end of every pass.
-			DataPrs(NN + CDbl(Lab1OutN.Text), DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, QScale)
-			DataMainas(NN, DciT, DciBA, Vbw, VMonita, DciV, DciWs, DciWr, DciVI, DciWI, Pmax, QScale)
+			DataPrs(NN + CDbl(Lab1OutN.Text), Vuv, Vvw, Vuw, VMonita, Iu, Iw, Iv, PW, Q, Qtv, QScale)
+			DataMainas(NN, Vuv, Vvw, Vuw, VMonita, Iu, Iw, Iv, PW, Q, Qtv, QScale)
 			' Each buffer slot is overwritten in turn; with Cp of 20 the 21st window lands in slot
 			' 0 again.
 			AA = ((AA + 1) Mod Cp)
-			DciBS(AA) = DciT
-			DciBW(AA) = DciBA
-			DciBV(AA) = Vbw
-			DciBAS(AA) = VMonita
-			Bps(AA) = Pmax
+			MVuv(AA) = Vuv
+			MVvw(AA) = Vvw
+			MVuw(AA) = Vuw
+			MVMonita(AA) = VMonita
+			MQtv(AA) = Qtv
 			For yy = 0 To HARMDIM.Yuko \ 2 - 2
 				
-				PBK(AA, yy) = DciV(yy)
-				QBK(AA, yy) = DciWr(yy)
-				IBK(AA, yy) = DciWs(yy)
+				MIu(AA, yy) = Iu(yy)
+				MIv(AA, yy) = Iv(yy)
+				MIw(AA, yy) = Iw(yy)
 				
 				For ss = 0 To 2
-					PBK_tyou(AA, yy, ss) = DciVI(yy, ss)
-					QBK_tyou(AA, yy, ss) = DciWI(yy, ss)
+					MPW(AA, yy, ss) = PW(yy, ss)
+					MQ(AA, yy, ss) = Q(yy, ss)
 				Next ss
 			Next yy
 			
 			' Output fires every Lab1OutN passes, and the first argument counts those windows from
 			' NN = Cp + 1. AveCunt counts the calls.
 			If ((NN - Cp) - 1) Mod CDbl(Lab1OutN.Text) = 0 Then
-				FileOut(((NN - Cp) - 1) \ CDbl(Lab1OutN.Text), Cp, DciBS, DciBW, DciBV, DciBAS, PBK, IBK, QBK, PBK_tyou, QBK_tyou, Bps, QScale)
+				FileOut(((NN - Cp) - 1) \ CDbl(Lab1OutN.Text), Cp, MVuv, MVvw, MVuw, MVMonita, MIu, MIw, MIv, MPW, MQ, MQtv, QScale)
 				AveCunt = AveCunt + 1
 			End If
 		Next NN
