@@ -19,8 +19,8 @@ Partial Friend Class Form1
         Dim QAMpm(HARMDIM.Yuko \ 2 - 2, 2) As Single
         Dim Flik As Single
         Dim Fliw As Single
-        Dim I As Single
-        Dim Qv As Single
+        Dim OutVal As Single
+        Dim QVal As Single
         Dim Ik As Short
         Dim k As Short
         Dim Ph As Short
@@ -72,12 +72,12 @@ Partial Friend Class Form1
         End If
         ' Converts the root value to volts: divide by the per-division count in V_Div, multiply by
         ' the range in Text7(0).
-        I = Flik / V_Div.Text * Text7.Item(0).Text
+        OutVal = Flik / V_Div.Text * Text7.Item(0).Text
         ' Check10 only stops file output. Totals and extremes are still updated.
         If Check10.Checked = False Then
             ' Row time is J times the interval in Text1, divided by 1000.
             Print(2, J * Val(Text1.Text) / 1000 & ",")
-            Print(2, I)
+            Print(2, OutVal)
         End If
         ' Each tracked array holds the running total in slot 0, the maximum in 1 and the minimum
         ' in 2. Interval J = 0 seeds all three with the first value, so J must restart at 0 for
@@ -85,12 +85,12 @@ Partial Friend Class Form1
         If AllSelFlg = 1 Then
             If J = 0 Then
                 For k = 0 To 2
-                    VAMm(k) = I
+                    VAMm(k) = OutVal
                 Next k
             Else
-                VAMm(0) = VAMm(0) + I
-                If VAMm(1) < I Then VAMm(1) = I
-                If VAMm(2) > I Then VAMm(2) = I
+                VAMm(0) = VAMm(0) + OutVal
+                If VAMm(1) < OutVal Then VAMm(1) = OutVal
+                If VAMm(2) > OutVal Then VAMm(2) = OutVal
             End If
         End If
         '######################################################
@@ -99,47 +99,47 @@ Partial Friend Class Form1
             Fliw = Math.Sqrt((IAMpm(0, Ik) + IAMpm(1, Ik) + IAMpm(2, Ik)) / 3 / Lab1OutN.Text)
             ' Current uses its own range, Text7(Ik + 1), and the 0.2 factor. The power lines below
             ' reuse both.
-            I = Fliw / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2
-            If Check10.Checked = False Then Print(2, "," & I)
+            OutVal = Fliw / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2
+            If Check10.Checked = False Then Print(2, "," & OutVal)
             If AllSelFlg = 1 Then
                 If J = 0 Then
                     For k = 0 To 2
-                        IAMm(Ik, k) = I
+                        IAMm(Ik, k) = OutVal
                     Next k
                 Else
-                    IAMm(Ik, 0) = IAMm(Ik, 0) + I
-                    If IAMm(Ik, 1) < I Then IAMm(Ik, 1) = I
-                    If IAMm(Ik, 2) > I Then IAMm(Ik, 2) = I
+                    IAMm(Ik, 0) = IAMm(Ik, 0) + OutVal
+                    If IAMm(Ik, 1) < OutVal Then IAMm(Ik, 1) = OutVal
+                    If IAMm(Ik, 2) > OutVal Then IAMm(Ik, 2) = OutVal
                 End If
             End If
         Next Ik
         For Ik = 0 To HARMDIM.Yuko \ 2 - 2
             ' Active power is divided by 1000. Reactive power on the next line uses Qts instead of
             ' the 0.2 and 1000 factors.
-            I = (PAMpm(Ik, 0) + PAMpm(Ik, 1) + PAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000
-            Qv = (QAMpm(Ik, 0) + QAMpm(Ik, 1) + QAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts
+            OutVal = (PAMpm(Ik, 0) + PAMpm(Ik, 1) + PAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000
+            QVal = (QAMpm(Ik, 0) + QAMpm(Ik, 1) + QAMpm(Ik, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts
             If Check10.Checked = False Then
-                Print(2, "," & I)
-                Print(2, "," & Qv)
+                Print(2, "," & OutVal)
+                Print(2, "," & QVal)
             End If
             If AllSelFlg = 1 Then
                 If J = 0 Then
                     For k = 0 To 2
-                        PAMm(Ik, k) = I
+                        PAMm(Ik, k) = OutVal
                     Next k
                 Else
-                    PAMm(Ik, 0) = PAMm(Ik, 0) + I
-                    If PAMm(Ik, 1) < I Then PAMm(Ik, 1) = I
-                    If PAMm(Ik, 2) > I Then PAMm(Ik, 2) = I
+                    PAMm(Ik, 0) = PAMm(Ik, 0) + OutVal
+                    If PAMm(Ik, 1) < OutVal Then PAMm(Ik, 1) = OutVal
+                    If PAMm(Ik, 2) > OutVal Then PAMm(Ik, 2) = OutVal
                 End If
                 If J = 0 Then
                     For k = 0 To 2
-                        QAMm(Ik, k) = Qv
+                        QAMm(Ik, k) = QVal
                     Next k
                 Else
-                    QAMm(Ik, 0) = QAMm(Ik, 0) + Qv
-                    If QAMm(Ik, 1) < Qv Then QAMm(Ik, 1) = Qv
-                    If QAMm(Ik, 2) > Qv Then QAMm(Ik, 2) = Qv
+                    QAMm(Ik, 0) = QAMm(Ik, 0) + QVal
+                    If QAMm(Ik, 1) < QVal Then QAMm(Ik, 1) = QVal
+                    If QAMm(Ik, 2) > QVal Then QAMm(Ik, 2) = QVal
                 End If
             End If
         Next Ik
@@ -161,46 +161,46 @@ Partial Friend Class Form1
             End If
             If AllSelFlg = 1 Then
                 For Ph = 0 To 2
-                    I = Math.Sqrt(VAMp(Ph) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text
+                    OutVal = Math.Sqrt(VAMp(Ph) / Lab1OutN.Text) / V_Div.Text * Text7.Item(0).Text
                     If J = 0 Then
                         For k = 0 To 2
-                            V3AMm(Ph, k) = I
+                            V3AMm(Ph, k) = OutVal
                         Next k
                     Else
-                        V3AMm(Ph, 0) = V3AMm(Ph, 0) + I
-                        If V3AMm(Ph, 1) < I Then V3AMm(Ph, 1) = I
-                        If V3AMm(Ph, 2) > I Then V3AMm(Ph, 2) = I
+                        V3AMm(Ph, 0) = V3AMm(Ph, 0) + OutVal
+                        If V3AMm(Ph, 1) < OutVal Then V3AMm(Ph, 1) = OutVal
+                        If V3AMm(Ph, 2) > OutVal Then V3AMm(Ph, 2) = OutVal
                     End If
                     For Ik = 0 To HARMDIM.Yuko \ 2 - 2
-                        I = Math.Sqrt(IAMpm(Ph, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2
+                        OutVal = Math.Sqrt(IAMpm(Ph, Ik) / Lab1OutN.Text) / V_Div.Text * Text7.Item(Ik + 1).Text / 0.2
                         If J = 0 Then
                             For k = 0 To 2
-                                I3AMm(Ph, Ik, k) = I
+                                I3AMm(Ph, Ik, k) = OutVal
                             Next k
                         Else
-                            I3AMm(Ph, Ik, 0) = I3AMm(Ph, Ik, 0) + I
-                            If I3AMm(Ph, Ik, 1) < I Then I3AMm(Ph, Ik, 1) = I
-                            If I3AMm(Ph, Ik, 2) > I Then I3AMm(Ph, Ik, 2) = I
+                            I3AMm(Ph, Ik, 0) = I3AMm(Ph, Ik, 0) + OutVal
+                            If I3AMm(Ph, Ik, 1) < OutVal Then I3AMm(Ph, Ik, 1) = OutVal
+                            If I3AMm(Ph, Ik, 2) > OutVal Then I3AMm(Ph, Ik, 2) = OutVal
                         End If
-                        I = PAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000
+                        OutVal = PAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text / 0.2 / 1000
                         If J = 0 Then
                             For k = 0 To 2
-                                P3AMm(Ph, Ik, k) = I
+                                P3AMm(Ph, Ik, k) = OutVal
                             Next k
                         Else
-                            P3AMm(Ph, Ik, 0) = P3AMm(Ph, Ik, 0) + I
-                            If P3AMm(Ph, Ik, 1) < I Then P3AMm(Ph, Ik, 1) = I
-                            If P3AMm(Ph, Ik, 2) > I Then P3AMm(Ph, Ik, 2) = I
+                            P3AMm(Ph, Ik, 0) = P3AMm(Ph, Ik, 0) + OutVal
+                            If P3AMm(Ph, Ik, 1) < OutVal Then P3AMm(Ph, Ik, 1) = OutVal
+                            If P3AMm(Ph, Ik, 2) > OutVal Then P3AMm(Ph, Ik, 2) = OutVal
                         End If
-                        Qv = QAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts
+                        QVal = QAMpm(Ik, Ph) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7.Item(0).Text * Text7.Item(Ik + 1).Text * Qts
                         If J = 0 Then
                             For k = 0 To 2
-                                Q3AMm(Ph, Ik, k) = Qv
+                                Q3AMm(Ph, Ik, k) = QVal
                             Next k
                         Else
-                            Q3AMm(Ph, Ik, 0) = Q3AMm(Ph, Ik, 0) + Qv
-                            If Q3AMm(Ph, Ik, 1) < Qv Then Q3AMm(Ph, Ik, 1) = Qv
-                            If Q3AMm(Ph, Ik, 2) > Qv Then Q3AMm(Ph, Ik, 2) = Qv
+                            Q3AMm(Ph, Ik, 0) = Q3AMm(Ph, Ik, 0) + QVal
+                            If Q3AMm(Ph, Ik, 1) < QVal Then Q3AMm(Ph, Ik, 1) = QVal
+                            If Q3AMm(Ph, Ik, 2) > QVal Then Q3AMm(Ph, Ik, 2) = QVal
                         End If
                     Next Ik
                 Next Ph

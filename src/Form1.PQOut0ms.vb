@@ -28,7 +28,7 @@ Partial Friend Class Form1
         Dim SwtUm() As Single
         Dim tmp, dtMax, dtIdx, dt0, dt1, dtSum As Single
         Dim sgnI As Short
-        Dim Sum1, Sumtmp, Sum2, LenSmooth, tmpXX As Single
+        Dim Sum1, Sumtmp, Sum2, OutVal, QVal As Single
         Dim ANum, j, lgc, aveNum, VcN, PhNum, CosC As Short
         Dim SmoothArm() As Single
 
@@ -195,12 +195,12 @@ Partial Friend Class Form1
             Next VcN
 
             tmpV = Math.Sqrt((SumH(0) + SumH(1) + SumH(2)) / aveNum / Lab1OutN.Text)
-            LenSmooth = tmpV / V_Div.Text * Text7(0).Text
+            OutVal = tmpV / V_Div.Text * Text7(0).Text
             If Check10.Checked = False Then
                 ' The first field of each row is VC3·Text1.Text/1000. For example, Text1=20 at
                 ' block 3 gives 0.06.
                 Print(2, VC3 * Val(Text1.Text) / 1000 & ",")
-                Print(2, LenSmooth)
+                Print(2, OutVal)
             End If
 
             ' Summary arrays use index 0 for the running sum, 1 for the maximum and 2 for the
@@ -208,12 +208,12 @@ Partial Friend Class Form1
             If AllSelFlg = 1 Then
                 If VC3 = 0 Then
                     For VcN = 0 To 2
-                        VAMm(VcN) = LenSmooth
+                        VAMm(VcN) = OutVal
                     Next VcN
                 Else
-                    VAMm(0) = VAMm(0) + LenSmooth
-                    If VAMm(1) < LenSmooth Then VAMm(1) = LenSmooth
-                    If VAMm(2) > LenSmooth Then VAMm(2) = LenSmooth
+                    VAMm(0) = VAMm(0) + OutVal
+                    If VAMm(1) < OutVal Then VAMm(1) = OutVal
+                    If VAMm(2) > OutVal Then VAMm(2) = OutVal
                 End If
             End If
 
@@ -238,18 +238,18 @@ Partial Friend Class Form1
 
             For j = 0 To HARMDIM.Yuko \ 2 - 2
                 tmpI = Math.Sqrt((HrmI(0, j) + HrmI(1, j) + HrmI(2, j)) / 3 / Lab1OutN.Text)
-                LenSmooth = tmpI / V_Div.Text * Text7(1 + j).Text / 0.2
-                If Check10.Checked = False Then Print(2, "," & LenSmooth)
+                OutVal = tmpI / V_Div.Text * Text7(1 + j).Text / 0.2
+                If Check10.Checked = False Then Print(2, "," & OutVal)
 
                 If AllSelFlg = 1 Then
                     If VC3 = 0 Then
                         For VcN = 0 To 2
-                            IAMm(j, VcN) = LenSmooth
+                            IAMm(j, VcN) = OutVal
                         Next VcN
                     Else
-                        IAMm(j, 0) = IAMm(j, 0) + LenSmooth
-                        If IAMm(j, 1) < LenSmooth Then IAMm(j, 1) = LenSmooth
-                        If IAMm(j, 2) > LenSmooth Then IAMm(j, 2) = LenSmooth
+                        IAMm(j, 0) = IAMm(j, 0) + OutVal
+                        If IAMm(j, 1) < OutVal Then IAMm(j, 1) = OutVal
+                        If IAMm(j, 2) > OutVal Then IAMm(j, 2) = OutVal
                     End If
                 End If
                 If Check1.CheckState = 1 Then
@@ -268,31 +268,31 @@ Partial Friend Class Form1
             Next j
 
             For j = 0 To HARMDIM.Yuko \ 2 - 2
-                LenSmooth = ((HrmP(j, 0) + HrmP(j, 1) + HrmP(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000)
-                tmpXX = ((HrmQ(j, 0) + HrmQ(j, 1) + HrmQ(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale)
+                OutVal = ((HrmP(j, 0) + HrmP(j, 1) + HrmP(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000)
+                QVal = ((HrmQ(j, 0) + HrmQ(j, 1) + HrmQ(j, 2)) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale)
                 If Check10.Checked = False Then
-                    Print(2, "," & LenSmooth)
-                    Print(2, "," & tmpXX)
+                    Print(2, "," & OutVal)
+                    Print(2, "," & QVal)
                 End If
                 If AllSelFlg = 1 Then
                     If VC3 = 0 Then
                         For VcN = 0 To 2
-                            PAMm(j, VcN) = LenSmooth
+                            PAMm(j, VcN) = OutVal
                         Next VcN
                     Else
-                        PAMm(j, 0) = PAMm(j, 0) + LenSmooth
-                        If PAMm(j, 1) < LenSmooth Then PAMm(j, 1) = LenSmooth
-                        If PAMm(j, 2) > LenSmooth Then PAMm(j, 2) = LenSmooth
+                        PAMm(j, 0) = PAMm(j, 0) + OutVal
+                        If PAMm(j, 1) < OutVal Then PAMm(j, 1) = OutVal
+                        If PAMm(j, 2) > OutVal Then PAMm(j, 2) = OutVal
                     End If
 
                     If VC3 = 0 Then
                         For VcN = 0 To 2
-                            QAMm(j, VcN) = tmpXX
+                            QAMm(j, VcN) = QVal
                         Next VcN
                     Else
-                        QAMm(j, 0) = QAMm(j, 0) + tmpXX
-                        If QAMm(j, 1) < tmpXX Then QAMm(j, 1) = tmpXX
-                        If QAMm(j, 2) > tmpXX Then QAMm(j, 2) = tmpXX
+                        QAMm(j, 0) = QAMm(j, 0) + QVal
+                        If QAMm(j, 1) < QVal Then QAMm(j, 1) = QVal
+                        If QAMm(j, 2) > QVal Then QAMm(j, 2) = QVal
                     End If
                 End If
             Next j
@@ -302,16 +302,16 @@ Partial Friend Class Form1
 
                 If Check10.Checked = False Then Print(2, "," & tmpZ / V_Div.Text * Text7(0).Text)
 
-                LenSmooth = tmpZ / V_Div.Text * Text7(0).Text
+                OutVal = tmpZ / V_Div.Text * Text7(0).Text
                 If AllSelFlg = 1 Then
                     If VC3 = 0 Then
                         For VcN = 0 To 2
-                            V5AMm(VcN) = LenSmooth
+                            V5AMm(VcN) = OutVal
                         Next VcN
                     Else
-                        V5AMm(0) = V5AMm(0) + LenSmooth
-                        If V5AMm(1) < LenSmooth Then V5AMm(1) = LenSmooth
-                        If V5AMm(2) > LenSmooth Then V5AMm(2) = LenSmooth
+                        V5AMm(0) = V5AMm(0) + OutVal
+                        If V5AMm(1) < OutVal Then V5AMm(1) = OutVal
+                        If V5AMm(2) > OutVal Then V5AMm(2) = OutVal
                     End If
                 End If
 
@@ -372,48 +372,48 @@ Partial Friend Class Form1
                 End If
                 If AllSelFlg = 1 Then
                     For PhNum = 0 To 2
-                        If Option3(0).Checked = True Then LenSmooth = Math.Sqrt(SumH(PhNum) / Lab1OutN.Text) / V_Div.Text * Text7(0).Text Else LenSmooth = Math.Sqrt(SumMm(PhNum) / Lab1OutN.Text) / V_Div.Text * Text7(0).Text
+                        If Option3(0).Checked = True Then OutVal = Math.Sqrt(SumH(PhNum) / Lab1OutN.Text) / V_Div.Text * Text7(0).Text Else OutVal = Math.Sqrt(SumMm(PhNum) / Lab1OutN.Text) / V_Div.Text * Text7(0).Text
 
                         If VC3 = 0 Then
                             For VcN = 0 To 2
-                                V3AMm(PhNum, VcN) = LenSmooth
+                                V3AMm(PhNum, VcN) = OutVal
                             Next VcN
                         Else
-                            V3AMm(PhNum, 0) = V3AMm(PhNum, 0) + LenSmooth
-                            If V3AMm(PhNum, 1) < LenSmooth Then V3AMm(PhNum, 1) = LenSmooth
-                            If V3AMm(PhNum, 2) > LenSmooth Then V3AMm(PhNum, 2) = LenSmooth
+                            V3AMm(PhNum, 0) = V3AMm(PhNum, 0) + OutVal
+                            If V3AMm(PhNum, 1) < OutVal Then V3AMm(PhNum, 1) = OutVal
+                            If V3AMm(PhNum, 2) > OutVal Then V3AMm(PhNum, 2) = OutVal
                         End If
                         For j = 0 To HARMDIM.Yuko \ 2 - 2
-                            LenSmooth = Math.Sqrt(HrmI(PhNum, j) / Lab1OutN.Text) / V_Div.Text * Text7(1 + j).Text / 0.2
+                            OutVal = Math.Sqrt(HrmI(PhNum, j) / Lab1OutN.Text) / V_Div.Text * Text7(1 + j).Text / 0.2
                             If VC3 = 0 Then
                                 For VcN = 0 To 2
-                                    I3AMm(PhNum, j, VcN) = LenSmooth
+                                    I3AMm(PhNum, j, VcN) = OutVal
                                 Next VcN
                             Else
-                                I3AMm(PhNum, j, 0) = I3AMm(PhNum, j, 0) + LenSmooth
-                                If I3AMm(PhNum, j, 1) < LenSmooth Then I3AMm(PhNum, j, 1) = LenSmooth
-                                If I3AMm(PhNum, j, 2) > LenSmooth Then I3AMm(PhNum, j, 2) = LenSmooth
+                                I3AMm(PhNum, j, 0) = I3AMm(PhNum, j, 0) + OutVal
+                                If I3AMm(PhNum, j, 1) < OutVal Then I3AMm(PhNum, j, 1) = OutVal
+                                If I3AMm(PhNum, j, 2) > OutVal Then I3AMm(PhNum, j, 2) = OutVal
                             End If
 
-                            LenSmooth = HrmP(j, PhNum) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000
+                            OutVal = HrmP(j, PhNum) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000
                             If VC3 = 0 Then
                                 For VcN = 0 To 2
-                                    P3AMm(PhNum, j, VcN) = LenSmooth
+                                    P3AMm(PhNum, j, VcN) = OutVal
                                 Next VcN
                             Else
-                                P3AMm(PhNum, j, 0) = P3AMm(PhNum, j, 0) + LenSmooth
-                                If P3AMm(PhNum, j, 1) < LenSmooth Then P3AMm(PhNum, j, 1) = LenSmooth
-                                If P3AMm(PhNum, j, 2) > LenSmooth Then P3AMm(PhNum, j, 2) = LenSmooth
+                                P3AMm(PhNum, j, 0) = P3AMm(PhNum, j, 0) + OutVal
+                                If P3AMm(PhNum, j, 1) < OutVal Then P3AMm(PhNum, j, 1) = OutVal
+                                If P3AMm(PhNum, j, 2) > OutVal Then P3AMm(PhNum, j, 2) = OutVal
                             End If
-                            tmpXX = HrmQ(j, PhNum) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
+                            QVal = HrmQ(j, PhNum) / Lab1OutN.Text / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
                             If VC3 = 0 Then
                                 For VcN = 0 To 2
-                                    Q3AMm(PhNum, j, VcN) = tmpXX
+                                    Q3AMm(PhNum, j, VcN) = QVal
                                 Next VcN
                             Else
-                                Q3AMm(PhNum, j, 0) = Q3AMm(PhNum, j, 0) + tmpXX
-                                If Q3AMm(PhNum, j, 1) < tmpXX Then Q3AMm(PhNum, j, 1) = tmpXX
-                                If Q3AMm(PhNum, j, 2) > tmpXX Then Q3AMm(PhNum, j, 2) = tmpXX
+                                Q3AMm(PhNum, j, 0) = Q3AMm(PhNum, j, 0) + QVal
+                                If Q3AMm(PhNum, j, 1) < QVal Then Q3AMm(PhNum, j, 1) = QVal
+                                If Q3AMm(PhNum, j, 2) > QVal Then Q3AMm(PhNum, j, 2) = QVal
                             End If
                         Next j
                     Next PhNum
