@@ -344,7 +344,7 @@ Partial Friend Class Form1
         Lab1OutN.Text = CStr(CSng(Lab1OutN.Text))
     End Sub
 
-    Private Sub Label21_ChangeUICues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label21.TextChanged
+    Private Sub Label21_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label21.TextChanged
         If Val(Label21.Text) < 200 Then
             Check13.Enabled = False
         Else
