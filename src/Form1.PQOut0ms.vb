@@ -28,7 +28,7 @@ Partial Friend Class Form1
         Dim SwtUm() As Single
         Dim tmp, dtMax, dtIdx, dt0, dt1, dtSum As Single
         Dim sgnI As Short
-        Dim Sum1, Sumtmp, Sum2, OutVal, QVal As Single
+        Dim Sum1, VMon, Sum2, OutVal, QVal As Single
         Dim ANum, j, lgc, aveNum, VcN, PhNum, CosC As Short
         Dim SmoothArm() As Single
 
@@ -85,7 +85,7 @@ Partial Friend Class Form1
                 SumMm(1) = SumMm(1) + dxp ^ 2 'V2
                 SumMm(2) = SumMm(2) + dxq ^ 2 'V5
 
-                Sumtmp = Math.Sqrt(((Dt(VcN3, 0) * chl(0)) ^ 2 + (Dt(VcN3, 1) * chl(1)) ^ 2 + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) ^ 2) / 3) / V_Div.Text * Text7(0).Text
+                VMon = Math.Sqrt(((Dt(VcN3, 0) * chl(0)) ^ 2 + (Dt(VcN3, 1) * chl(1)) ^ 2 + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) ^ 2) / 3) / V_Div.Text * Text7(0).Text
 
                 If Check1.CheckState = 1 Then
                     SVcSin(0) = SVcSin(0) + Dt(VcN3, 0) * chl(0) * Sn(0, VcN)
@@ -142,9 +142,9 @@ Partial Friend Class Form1
                     HrmQ(j, 0) = HrmQ(j, 0) + Dt(VcN3, 1) * chl(1) * (-dt1)
                     HrmQ(j, 1) = HrmQ(j, 1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum
                     If Check12(0).CheckState = 1 And Val(Text8(0).Text) - 1 = j Then
-                        Sumtmp = Sumtmp + (Dt(VcN3, 0) * chl(0) * dt1 + Dt(VcN3, 1) * chl(1) * dt0) * Val(Text9(0).Text) / Sumtmp * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000 _
-                                             + (Dt(VcN3, 0) * chl(0) * dt0 + Dt(VcN3, 1) * chl(1) * (-dt1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum) * Val(Text9(1).Text) / Sumtmp * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
-                        Sum1 = Sum1 + Sumtmp ^ 2
+                        VMon = VMon + (Dt(VcN3, 0) * chl(0) * dt1 + Dt(VcN3, 1) * chl(1) * dt0) * Val(Text9(0).Text) / VMon * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000 _
+                                             + (Dt(VcN3, 0) * chl(0) * dt0 + Dt(VcN3, 1) * chl(1) * (-dt1) + (Dt(VcN3, 0) * chl(0) - Dt(VcN3, 1) * chl(1)) * dtSum) * Val(Text9(1).Text) / VMon * 1000 / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text * QScale
+                        Sum1 = Sum1 + VMon ^ 2
                     End If
                     If Check12(1).CheckState = 1 And Val(Text8(1).Text) - 1 = j Then
                         Sum2 = Sum2 + (Dt(VcN3, 0) * chl(0) * dt1 + Dt(VcN3, 1) * chl(1) * dt0) * -Val(Text9(3).Text) / V_Div.Text ^ 2 * Text7(0).Text * Text7(1 + j).Text / 0.2 / 1000 _

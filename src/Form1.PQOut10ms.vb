@@ -141,7 +141,7 @@ Partial Friend Class Form1
 	Sub DataPrs(ByRef Cn As Object, ByRef Vuv As Object, ByRef Vvw As Object, ByRef Vuw As Object, ByRef VMonita As Object, ByRef Iu() As Single, ByRef Iw() As Single, ByRef Iv() As Single, ByRef PW(,) As Single, ByRef Q(,) As Single, ByRef Qtv As Object, ByRef Qts As Object)
 		
 		Dim V0u As Single
-		Dim Pmax As Single
+		Dim VMon As Single
 		Dim Vus As Single
 		Dim Vvs As Single
 		
@@ -165,12 +165,12 @@ Partial Friend Class Form1
 			
 		End If
 		
-		Pmax = System.Math.Sqrt((((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0)) ^ 2 + (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1)) ^ 2) + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) ^ 2) / 3) / CDbl(V_Div.Text) * CDbl(Text7(0).Text)
+		VMon = System.Math.Sqrt((((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0)) ^ 2 + (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1)) ^ 2) + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) ^ 2) / 3) / CDbl(V_Div.Text) * CDbl(Text7(0).Text)
 		
 		Dim Ielc As Single
 		Dim IelR As Single
 		Dim IelS As Single
-		Dim CHK As Short
+		Dim Sign As Short
 		
 		Dim CAL As Short
 		
@@ -179,13 +179,13 @@ Partial Friend Class Form1
 		' 0 to 2 and reads columns 2 to 7.
 		For CAL = 0 To HARMDIM.Yuko \ 2 - 2
 			If Check7(CAL).CheckState = 1 Then
-				CHK = -1
+				Sign = -1
 			Else
-				CHK = 1
+				Sign = 1
 			End If
 			
-			IelR = HARMDIM.Dt(Cn, CAL * 2 + 2) * HARMDIM.chl(CAL * 2 + 2) * CHK
-			IelS = HARMDIM.Dt(Cn, CAL * 2 + 3) * HARMDIM.chl(CAL * 2 + 3) * CHK
+			IelR = HARMDIM.Dt(Cn, CAL * 2 + 2) * HARMDIM.chl(CAL * 2 + 2) * Sign
+			IelS = HARMDIM.Dt(Cn, CAL * 2 + 3) * HARMDIM.chl(CAL * 2 + 3) * Sign
 			
 			Ielc = IelR + IelS
 			' Ielc still holds the unconverted sum while both currents are rewritten, and Check9
@@ -215,14 +215,14 @@ Partial Friend Class Form1
 			Q(CAL, 1) = Q(CAL, 1) + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) * Ielc
 			
 			' Text8 holds a 1-based channel number, so this branch runs for at most one CAL per
-			' call and changes the local Pmax only once. It divides by Pmax, so zero voltage on
+			' call and changes the local VMon only once. It divides by VMon, so zero voltage on
 			' both channels gives a non-finite result.
 			If ((Check12(0).CheckState = 1) And (VB.Val(Text8(0).Text) - 1 = CAL)) Then
 				
 				' 10秒VIP推移グラフ演算
-				Pmax = Pmax + ((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelR + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * IelS) * VB.Val(Text9(0).Text) / Pmax * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text) / 0.2 / 1000) + (((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelS + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * -IelR + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) * Ielc) * VB.Val(Text9(1).Text) / Pmax * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text)) * Qts)
+				VMon = VMon + ((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelR + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * IelS) * VB.Val(Text9(0).Text) / VMon * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text) / 0.2 / 1000) + (((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelS + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * -IelR + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) * Ielc) * VB.Val(Text9(1).Text) / VMon * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text)) * Qts)
 				' VMonita sums the square of this combined value, not of the voltage alone.
-				VMonita = VMonita + Pmax ^ 2
+				VMonita = VMonita + VMon ^ 2
 				
 			End If
 			
@@ -239,13 +239,13 @@ Partial Friend Class Form1
 	
 	''' <summary>
 	''' Removes sample Cn from the same sums. Each term must stay the exact negative of the one in
-	''' DataPrs, or the sliding totals stop matching the window. The trend line keeps the same Pmax
+	''' DataPrs, or the sliding totals stop matching the window. The trend line keeps the same VMon
 	''' formula because only its square is subtracted.
 	''' </summary>
 	Sub DataMainas(ByRef Cn As Object, ByRef Vuv As Object, ByRef Vvw As Object, ByRef Vuw As Object, ByRef VMonita As Object, ByRef Iu() As Single, ByRef Iw() As Single, ByRef Iv() As Single, ByRef PW(,) As Single, ByRef Q(,) As Single, ByRef Qtv As Object, ByRef Qts As Object)
 		
 		Dim V0u As Single
-		Dim Pmax As Single
+		Dim VMon As Single
 		Dim Vus As Single
 		Dim Vvs As Single
 		
@@ -267,24 +267,24 @@ Partial Friend Class Form1
 			
 		End If
 		
-		Pmax = System.Math.Sqrt((((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0)) ^ 2 + (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1)) ^ 2) + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) ^ 2) / 3) / CDbl(V_Div.Text) * CDbl(Text7(0).Text)
+		VMon = System.Math.Sqrt((((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0)) ^ 2 + (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1)) ^ 2) + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) ^ 2) / 3) / CDbl(V_Div.Text) * CDbl(Text7(0).Text)
 		
 		Dim Ielc As Single
 		Dim IelR As Single
 		Dim IelS As Single
-		Dim CHK As Short
+		Dim Sign As Short
 		Dim CAL As Short
 		
 		
 		For CAL = 0 To HARMDIM.Yuko \ 2 - 2
 			If Check7(CAL).CheckState = 1 Then
-				CHK = -1
+				Sign = -1
 			Else
-				CHK = 1
+				Sign = 1
 			End If
 			
-			IelR = HARMDIM.Dt(Cn, CAL * 2 + 2) * HARMDIM.chl(CAL * 2 + 2) * CHK
-			IelS = HARMDIM.Dt(Cn, CAL * 2 + 3) * HARMDIM.chl(CAL * 2 + 3) * CHK
+			IelR = HARMDIM.Dt(Cn, CAL * 2 + 2) * HARMDIM.chl(CAL * 2 + 2) * Sign
+			IelS = HARMDIM.Dt(Cn, CAL * 2 + 3) * HARMDIM.chl(CAL * 2 + 3) * Sign
 			
 			Ielc = IelR + IelS
 			If Check9(CAL).CheckState = 1 Then
@@ -317,8 +317,8 @@ Partial Friend Class Form1
 			If ((Check12(0).CheckState = 1) And (VB.Val(Text8(0).Text) - 1 = CAL)) Then
 				
 				' 10秒VIP推移グラフ演算
-				Pmax = Pmax + ((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelR + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * IelS) * VB.Val(Text9(0).Text) / Pmax * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text) / 0.2 / 1000) + (((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelS + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * -IelR + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) * Ielc) * VB.Val(Text9(1).Text) / Pmax * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text)) * Qts)
-				VMonita = VMonita - Pmax ^ 2
+				VMon = VMon + ((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelR + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * IelS) * VB.Val(Text9(0).Text) / VMon * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text) / 0.2 / 1000) + (((HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) * IelS + HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1) * -IelR + (HARMDIM.Dt(Cn, 0) * HARMDIM.chl(0) - (HARMDIM.Dt(Cn, 1) * HARMDIM.chl(1))) * Ielc) * VB.Val(Text9(1).Text) / VMon * 1000 / (CDbl(V_Div.Text) ^ 2) * CDbl(Text7(0).Text) * CDbl(Text7(1 + CAL).Text)) * Qts)
+				VMonita = VMonita - VMon ^ 2
 				
 			End If
 			

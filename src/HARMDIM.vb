@@ -80,7 +80,7 @@ Module HARMDIM
 		' must already be bit-reversed, and Wr/Wi need at least 2^(l0-1) entries.
 		Dim be, bf, k As Integer
 		Dim n, m2, n3, n4 As Integer
-		Dim L8, FR, FI, CS1, SN1 As Single
+		Dim L8, BfR, BfI, BeR, BeI As Single
 		
 		For L8 = 0 To l0 - 1 '0～10(FFTB-1)
 			
@@ -99,15 +99,15 @@ Module HARMDIM
 					
 					' All four results are computed before either slot is written, since the
 					' second pair still needs the old FFTr(be) and FFTi(be).
-					CS1 = FFTr(be) + FFTr(bf) * Wr(n) - FFTi(bf) * Wi(n) 
-					SN1 = FFTi(be) + FFTr(bf) * Wi(n) + FFTi(bf) * Wr(n) 
-					FR = FFTr(be) - FFTr(bf) * Wr(n) + FFTi(bf) * Wi(n) 
-					FI = FFTi(be) - FFTr(bf) * Wi(n) - FFTi(bf) * Wr(n) 
+					BeR = FFTr(be) + FFTr(bf) * Wr(n) - FFTi(bf) * Wi(n) 
+					BeI = FFTi(be) + FFTr(bf) * Wi(n) + FFTi(bf) * Wr(n) 
+					BfR = FFTr(be) - FFTr(bf) * Wr(n) + FFTi(bf) * Wi(n) 
+					BfI = FFTi(be) - FFTr(bf) * Wi(n) - FFTi(bf) * Wr(n) 
 					
-					FFTr(be) = CS1
-					FFTi(be) = SN1
-					FFTr(bf) = FR
-					FFTi(bf) = FI
+					FFTr(be) = BeR
+					FFTi(be) = BeI
+					FFTr(bf) = BfR
+					FFTi(bf) = BfI
 					
 				Next n4
 			Next k
