@@ -99,7 +99,6 @@ Partial Friend Class Form1
 		'110221
 		CSVStep = 1 '配列の時間間隔
 
-		' The year goes in as text through the implicit conversion Option Strict Off allows.
 		Text6.Text = VB.Year(VB.Now)
 
         ' A 1-by-1 array, so OutDT2 is not Nothing when first read.
